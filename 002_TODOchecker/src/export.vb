@@ -354,7 +354,7 @@ Public Class export
                                     ' January (1 is FirstWeekOfYear.Jan1). Week 7 with a year part
                                     ' of 2000 gives 200007. The year part is taken from TodayDay,
                                     ' not from expSDay.
-                                    DateT = DatePart(DateInterval.Year, TodayDay, Microsoft.VisualBasic.FirstDayOfWeek.Sunday, 1) * 100 + DatePart(DateInterval.WeekOfYear, expSDay, Microsoft.VisualBasic.FirstDayOfWeek.Sunday, 1)
+                                    DateT = DatePart(DateInterval.Year, TodayDay, Microsoft.VisualBasic.FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) * 100 + DatePart(DateInterval.WeekOfYear, expSDay, Microsoft.VisualBasic.FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
                                     Do While rs.Read()
                                         st1 = CStr(rs(0))
                                         sql2 = "select close_flg,hy_nam,finish_date from todo_record where item_code=" & rs(1) & " and rec_day=" & DateT & " and tree_key=" & Cheng(st1)

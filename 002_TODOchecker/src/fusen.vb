@@ -11,7 +11,7 @@ Public Class fusen
     e As System.Windows.Forms.MouseEventArgs) Handles Label1.MouseDown, Label2.MouseDown
         ' Clicks < 2 keeps the second press of a double-click from starting another drag, so the
         ' DoubleClick handlers still run.
-        If e.Button = Windows.Forms.MouseButtons.Left And e.Clicks < 2 Then
+        If e.Button = MouseButtons.Left And e.Clicks < 2 Then
             Dim ts As String = "" ' ドラッグ時にデータオブジェクトに保存すしておく文字列
             ' DoDragDrop returns only when the drag ends, so the clipboard text below is read
             ' after the drop. The form has AllowDrop set, so it is its own drop target and the
@@ -24,7 +24,7 @@ Public Class fusen
                 Gstr = Clipboard.GetText()
             End If
 
-        ElseIf e.Button = Windows.Forms.MouseButtons.Right And e.Clicks < 2 Then
+        ElseIf e.Button = MouseButtons.Right And e.Clicks < 2 Then
 
             ' The "done until the date changes" item is hidden for Button1.Tag 0, 1 and 5. Button2
             ' sends these same values straight to Cfu_check_Click.

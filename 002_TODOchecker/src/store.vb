@@ -17,26 +17,26 @@ Module store
   Public Sub Msg_update()
     If Dac_flg Then
       If _Store_IsPaid Then
-        Form1.Button3.Enabled = False
+        Var.Button3.Enabled = False
         If Japan_flg Then
-          Form1.Button3.Text = "寄付"
-          Form1.Label1.Text = "寄付いただき、ありがとうございました。"
-          Form1.ToolStripStatusLabel1.Text = "寄付のお願い"
+          Var.Button3.Text = "寄付"
+          Var.Label1.Text = "寄付いただき、ありがとうございました。"
+          Var.ToolStripStatusLabel1.Text = "寄付のお願い"
         Else
-          Form1.Button3.Text = "Donation"
-          Form1.Label1.Text = "Thank you for your donation."
-          Form1.ToolStripStatusLabel1.Text = "Donation request"
+          Var.Button3.Text = "Donation"
+          Var.Label1.Text = "Thank you for your donation."
+          Var.ToolStripStatusLabel1.Text = "Donation request"
         End If
       Else
-        Form1.Button3.Enabled = True
+        Var.Button3.Enabled = True
         If Japan_flg Then
-          Form1.Button3.Text = "寄付"
-          Form1.Label1.Text = "本ソフトを気に入っていただけたなら、ライセンスを取得して寄付をお願いします。"
-          Form1.ToolStripStatusLabel1.Text = "寄付のお願い"
+          Var.Button3.Text = "寄付"
+          Var.Label1.Text = "本ソフトを気に入っていただけたなら、ライセンスを取得して寄付をお願いします。"
+          Var.ToolStripStatusLabel1.Text = "寄付のお願い"
         Else
-          Form1.Button3.Text = "Donation"
-          Form1.Label1.Text = "If you like this software, please donate by get a license. "
-          Form1.ToolStripStatusLabel1.Text = "Donation request"
+          Var.Button3.Text = "Donation"
+          Var.Label1.Text = "If you like this software, please donate by get a license. "
+          Var.ToolStripStatusLabel1.Text = "Donation request"
         End If
       End If
     End If

@@ -109,9 +109,9 @@ Partial Public Class todomain
                                     ' later day clears the colour.
                                     Select Case DateDiff("d", define.TodayDay, WTimeN) '今日とカレンダー指定日の差
                                         Case Is < 0
-                                            DGItem.Cells(1).Style.BackColor = Color.FromOle(define.Limit_color)
+                                            DGItem.Cells(1).Style.BackColor = ColorTranslator.FromOle(define.Limit_color)
                                         Case 0
-                                            DGItem.Cells(1).Style.BackColor = Color.FromOle(define.SLimit_color)
+                                            DGItem.Cells(1).Style.BackColor = ColorTranslator.FromOle(define.SLimit_color)
                                         Case Is > 0
                                             DGItem.Cells(1).Style.BackColor = DataGridView1.BackgroundColor
                                     End Select
@@ -121,15 +121,15 @@ Partial Public Class todomain
                                     WTimeS = WN
                                     Select Case DateDiff("d", define.TodayDay, SelectDay) '今日とカレンダー指定日の差
                                         Case Is < 0
-                                            DGItem.Cells(1).Style.BackColor = Color.FromOle(define.Limit_color)
+                                            DGItem.Cells(1).Style.BackColor = ColorTranslator.FromOle(define.Limit_color)
                                         Case Is = 0
                                             ' WTimeS is a String, so this compares numerically
                                             ' with NowT. A limit equal to the current minute is
                                             ' marked due-today, and an earlier one is overdue.
                                             If NowT > WTimeS Then
-                                                DGItem.Cells(1).Style.BackColor = Color.FromOle(define.Limit_color)
+                                                DGItem.Cells(1).Style.BackColor = ColorTranslator.FromOle(define.Limit_color)
                                             ElseIf NowT = WTimeS Then
-                                                DGItem.Cells(1).Style.BackColor = Color.FromOle(define.SLimit_color)
+                                                DGItem.Cells(1).Style.BackColor = ColorTranslator.FromOle(define.SLimit_color)
                                             Else
                                                 DGItem.Cells(1).Style.BackColor = DataGridView1.BackgroundColor
                                             End If
@@ -140,12 +140,12 @@ Partial Public Class todomain
                                     WTimeS = WN
                                     Select Case DateDiff("d", define.TodayDay, DataGridView1.Item(2, ItemI).Value) '今日とカレンダー指定日の差
                                         Case Is < 0
-                                            DGItem.Cells(1).Style.BackColor = Color.FromOle(define.Limit_color)
+                                            DGItem.Cells(1).Style.BackColor = ColorTranslator.FromOle(define.Limit_color)
                                         Case 0
                                             If NowT > WTimeS Then
-                                                DGItem.Cells(1).Style.BackColor = Color.FromOle(define.Limit_color)
+                                                DGItem.Cells(1).Style.BackColor = ColorTranslator.FromOle(define.Limit_color)
                                             ElseIf NowT = WTimeS Then
-                                                DGItem.Cells(1).Style.BackColor = Color.FromOle(define.SLimit_color)
+                                                DGItem.Cells(1).Style.BackColor = ColorTranslator.FromOle(define.SLimit_color)
                                             Else
                                                 DGItem.Cells(1).Style.BackColor = DataGridView1.BackgroundColor
                                             End If
@@ -159,12 +159,12 @@ Partial Public Class todomain
                                     ' the weekday decides: an earlier weekday is overdue.
                                     Select Case DateDiff("ww", define.TodayDay, SelectDay) '今日と選択日を比べ
                                         Case Is < 0 '期限切れ
-                                            DGItem.Cells(1).Style.BackColor = Color.FromOle(define.Limit_color)
+                                            DGItem.Cells(1).Style.BackColor = ColorTranslator.FromOle(define.Limit_color)
                                         Case 0 '今週
                                             If DatePart("w", define.TodayDay) > WTimeS Then '当日の曜日より小さい曜日
-                                                DGItem.Cells(1).Style.BackColor = Color.FromOle(define.Limit_color)
+                                                DGItem.Cells(1).Style.BackColor = ColorTranslator.FromOle(define.Limit_color)
                                             ElseIf DatePart("w", define.TodayDay) = WTimeS Then '当日
-                                                DGItem.Cells(1).Style.BackColor = Color.FromOle(define.SLimit_color)
+                                                DGItem.Cells(1).Style.BackColor = ColorTranslator.FromOle(define.SLimit_color)
                                             Else '当日の曜日より大きい曜日
                                                 DGItem.Cells(1).Style.BackColor = DataGridView1.BackgroundColor
                                             End If
@@ -177,12 +177,12 @@ Partial Public Class todomain
                                     ' day number decides, like the weekday test above.
                                     Select Case DateDiff("m", define.TodayDay, SelectDay) '今日と選択日を比べ
                                         Case Is < 0 '期限切れ
-                                            DGItem.Cells(1).Style.BackColor = Color.FromOle(define.Limit_color)
+                                            DGItem.Cells(1).Style.BackColor = ColorTranslator.FromOle(define.Limit_color)
                                         Case 0 '今月
                                             If DatePart("d", define.TodayDay) > WTimeS Then '当日の日数より小さい日数
-                                                DGItem.Cells(1).Style.BackColor = Color.FromOle(define.Limit_color)
+                                                DGItem.Cells(1).Style.BackColor = ColorTranslator.FromOle(define.Limit_color)
                                             ElseIf DatePart("d", define.TodayDay) = WTimeS Then '当日
-                                                DGItem.Cells(1).Style.BackColor = Color.FromOle(define.SLimit_color)
+                                                DGItem.Cells(1).Style.BackColor = ColorTranslator.FromOle(define.SLimit_color)
                                             Else '当日の日数より大きい日数
                                                 DGItem.Cells(1).Style.BackColor = DataGridView1.BackgroundColor
                                             End If

@@ -1,0 +1,34 @@
+#!/bin/bash
+# Builds and tests both programs, or starts one of them, on Mono (see README.md).
+#   bash run.sh test                     build both programs and run the tests under Xvfb
+#   bash run.sh TODOchecker [file.omi]   start TODOchecker on the display in $DISPLAY
+#   bash run.sh todoadmin                start todoadmin beside TODOchecker.exe
+set -e
+top=$(cd "$(dirname "$0")" && pwd)
+packages=${NUGET_PACKAGES:-$HOME/.nuget/packages}
+# The code's paths are written with backslashes.
+export MONO_IOMAP=all
+# Mono's machine registry: a writable copy, outside the repository, of the seed in stubs/registry.
+seed_registry() {
+    mkdir -p "$MONO_REGISTRY_PATH"
+    cp -rn "$top/stubs/registry/." "$MONO_REGISTRY_PATH"
+}
+case "$1" in
+test)
+    dotnet build "$top/tests/Tests.vbproj" -nologo -v:q
+    # The tests get a registry and a home folder of their own.
+    export MONO_REGISTRY_PATH=$(mktemp -d) HOME=$(mktemp -d)
+    seed_registry
+    xvfb-run -a -s "-screen 0 1400x1000x24" mono "$packages/nunit.consolerunner/3.16.3/tools/nunit3-console.exe" \
+        "$top/tests/bin/Tests.dll" --inprocess --noresult
+    ;;
+TODOchecker|todoadmin)
+    export MONO_REGISTRY_PATH=${MONO_REGISTRY_PATH:-$HOME/.todochecker/registry}
+    seed_registry
+    exec mono "$top/bin/$1.exe" "${@:2}"
+    ;;
+*)
+    sed -n '2,5p' "$0"
+    exit 2
+    ;;
+esac
