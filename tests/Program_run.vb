@@ -17,6 +17,7 @@ Public Class Program_run
     Private Shared ReadOnly Steps As New Queue(Of Action)
     Private Shared Failure As Exception
     Private Shared In_step As Boolean
+    Private Shared ReadOnly Handled As New HashSet(Of Form)
     Private Shared Started As Date
 
     ''' <summary>Runs body in a new AppDomain on a new empty folder, or on the given one.</summary>
@@ -95,25 +96,38 @@ Public Class Program_run
         If Failure IsNot Nothing Then Throw New Exception("A step failed: " & Failure.ToString())
     End Sub
 
+    ' The timer only posts the work to the message loop, so that a step or an answer that opens
+    ' a dialog of its own does not hold up the timer that answers that dialog.
     Private Shared Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
         Dim forms As Form() = Application.OpenForms.Cast(Of Form)().ToArray()
+        If forms.Length = 0 Then Return
         Dim dialog As Form = forms.LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
         If dialog IsNot Nothing Then
-            Answer_dialog(dialog)
+            If Handled.Add(dialog) Then dialog.BeginInvoke(New Action(Sub() Attempt(Sub() Answer_dialog(dialog))))
         ElseIf (Now - Started).TotalSeconds > 120 Then
             Failure = New TimeoutException("The program did not end.")
             Application.Exit()
-        ElseIf Not In_step AndAlso forms.Length > 0 AndAlso forms(0).Visible Then
+        ElseIf Not In_step AndAlso forms(0).Visible Then
             In_step = True
-            Try
-                If Steps.Count > 0 Then Steps.Dequeue()() Else forms(0).Close()
-            Catch ex As Exception
-                Failure = ex
-                Steps.Clear()
-                forms(0).Close()
-            End Try
-            In_step = False
+            forms(0).BeginInvoke(New Action(Sub() Attempt(AddressOf Next_step)))
         End If
+    End Sub
+
+    Private Shared Sub Next_step()
+        In_step = True
+        If Steps.Count > 0 Then Steps.Dequeue()() Else Application.OpenForms(0).Close()
+        In_step = False
+    End Sub
+
+    ' A failure ends the steps, and the program with them.
+    Private Shared Sub Attempt(ByVal action As Action)
+        Try
+            action()
+        Catch ex As Exception
+            If Failure Is Nothing Then Failure = ex
+            Steps.Clear()
+            In_step = False
+        End Try
     End Sub
 
     Private Shared Sub Answer_dialog(ByVal dialog As Form)

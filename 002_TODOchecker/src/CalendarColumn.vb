@@ -37,7 +37,7 @@ Public Class CalendarEditingControl
     Inherits DateTimePicker
     Implements IDataGridViewEditingControl
 
-    Public Property EditingControlDataGridView As DataGridView Implements IDataGridViewEditingControl.EditingControlDataGridView
+    Public Property EditingControlDataGridView As System.Windows.Forms.DataGridView Implements IDataGridViewEditingControl.EditingControlDataGridView
     Public Property EditingControlRowIndex As Integer Implements IDataGridViewEditingControl.EditingControlRowIndex
     Public Property EditingControlValueChanged As Boolean Implements IDataGridViewEditingControl.EditingControlValueChanged
 

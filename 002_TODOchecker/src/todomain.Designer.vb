@@ -104,7 +104,7 @@ Partial Class todomain
         Me.StatusStrip4 = New System.Windows.Forms.StatusStrip()
         Me.ToolStripStatusLabel4 = New System.Windows.Forms.ToolStripStatusLabel()
         Me.Panel3 = New System.Windows.Forms.Panel()
-        Me.DataGridView1 = New System.Windows.Forms.DataGridView()
+        Me.DataGridView1 = New TODOchecker.DataGridView()
         Me.C1 = New System.Windows.Forms.DataGridViewImageColumn()
         Me.C2 = New System.Windows.Forms.DataGridViewCheckBoxColumn()
         Me.C6 = New TODOchecker.CalendarColumn()

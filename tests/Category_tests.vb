@@ -1,0 +1,36 @@
+Imports NUnit.Framework
+Imports TODOchecker
+
+<TestFixture>
+Public Class Category_tests
+
+    <Test>
+    Public Sub A_folder_is_added_renamed_and_deleted()
+        Program_run.In_folder(AddressOf Add_rename_delete)
+    End Sub
+
+    Private Shared Sub Add_rename_delete()
+        Dim key As String = Nothing
+        Program_run.Answer("No")
+        Program_run.Step(Sub()
+                             Click(Main.Tb_todo)
+                             Click_node(Node(MSG.MSG47))
+                             Click(Main.t_add)
+                             Assert.That(Main.TreeView1.SelectedNode.Text, [Is].EqualTo(MSG.MSG34))
+                             key = Main.TreeView1.SelectedNode.Name
+                             Main.TreeView1.Controls.OfType(Of TextBox)().Single().Text = "Shop's list"
+                             Main.TreeView1.SelectedNode.EndEdit(False)
+                             Assert.That(Main.TreeView1.SelectedNode.Text, [Is].EqualTo("Shop's list"))
+                             Assert.That(Program_run.Rows("TODO.omi", "select tree_nam from todo_tree where tree_key='" & key & "'").Single()(0), [Is].EqualTo("Shop's list"))
+                         End Sub)
+        Program_run.Answer("Yes")
+        Program_run.Step(Sub()
+                             Click(Main.t_dell)
+                             Assert.That(Program_run.Rows("TODO.omi", "select tree_nam from todo_tree where tree_key='" & key & "'"), [Is].Empty)
+                             Assert.That(Main.TreeView1.SelectedNode.Text, [Is].EqualTo(MSG.MSG47))
+                         End Sub)
+        Start()
+        Assert.That(Program_run.Messages, [Is].EqualTo({MSG.MSG73, MSG.MSG5}))
+    End Sub
+
+End Class

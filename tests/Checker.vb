@@ -1,0 +1,77 @@
+Imports System.Reflection
+Imports TODOchecker
+
+''' <summary>TODOchecker as a test drives it, inside the AppDomain of Program_run.</summary>
+Public Module Checker
+
+    Public ReadOnly Property Main As todomain
+        Get
+            Return TODOchecker.My.MyProject.Forms.todomain
+        End Get
+    End Property
+
+    Public Sub Start(ParamArray args() As String)
+        Program_run.Run(AddressOf todomain.Main, TODOchecker.My.MyProject.Application, args)
+    End Sub
+
+    ''' <summary>A first start in the program's empty folder, without the tutorial.</summary>
+    Public Sub First_start()
+        Program_run.Answer("No")
+        Start()
+    End Sub
+
+    Public Function Node(ByVal text As String) As TreeNode
+        Return All_nodes(Main.TreeView1.Nodes).First(Function(n) n.Text = text)
+    End Function
+
+    Public Function All_nodes(ByVal nodes As TreeNodeCollection) As IEnumerable(Of TreeNode)
+        Return nodes.Cast(Of TreeNode)().SelectMany(Function(n) {n}.Concat(All_nodes(n.Nodes)))
+    End Function
+
+    ''' <summary>Raises a control's event through its protected On... method, as a user's action would.</summary>
+    Public Sub Raise(ByVal control As Object, ByVal on_event As String, ByVal args As EventArgs)
+        control.GetType().GetMethod(on_event, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, {args.GetType()}, Nothing).Invoke(control, {args})
+    End Sub
+
+    ''' <summary>
+    ''' A click on a menu item or tool button. As in .NET Framework, it also raises the ItemClicked
+    ''' of the strip that holds the item, which Mono's PerformClick leaves out.
+    ''' </summary>
+    Public Sub Click(ByVal item As ToolStripItem)
+        item.PerformClick()
+        If item.Owner IsNot Nothing Then Raise(item.Owner, "OnItemClicked", New ToolStripItemClickedEventArgs(item))
+    End Sub
+
+    ''' <summary>A click on a category of the tree.</summary>
+    Public Sub Click_node(ByVal n As TreeNode)
+        Main.TreeView1.SelectedNode = n
+        Raise(Main.TreeView1, "OnNodeMouseClick", New TreeNodeMouseClickEventArgs(n, MouseButtons.Left, 1, 0, 0))
+    End Sub
+
+    ''' <summary>Edits the name of the last item (Nam), types text into it and ends the edit.</summary>
+    Public Sub Type_into_cell(ByVal text As String)
+        Select_cell(4, Main.DataGridView1.Rows.Count - 1)
+        Click(Main.l_nam)
+        Main.DataGridView1.EditingControl.Text = text
+        Main.DataGridView1.EndEdit()
+    End Sub
+
+    ''' <summary>Selects a cell of the grid and sets the menus for it, as a click on it does.</summary>
+    Public Sub Select_cell(ByVal column As Integer, ByVal row As Integer)
+        Main.DataGridView1.CurrentCell = Main.DataGridView1.Item(column, row)
+        Main.DataGridView1.CurrentCell.Selected = True
+        Main.DataGridView1_menu_contorol()
+    End Sub
+
+    ''' <summary>A click on the check box of a row.</summary>
+    Public Sub Check_row(ByVal row As Integer)
+        Select_cell(1, row)
+        Raise(Main.DataGridView1, "OnCellContentClick", New DataGridViewCellEventArgs(1, row))
+    End Sub
+
+    ''' <summary>The names of the grid's items, in order.</summary>
+    Public Function Item_names() As String()
+        Return Main.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(4).Value)).ToArray()
+    End Function
+
+End Module

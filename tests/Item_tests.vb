@@ -1,0 +1,57 @@
+Imports NUnit.Framework
+Imports TODOchecker
+
+<TestFixture>
+Public Class Item_tests
+
+    Private Shared Function Items_in_file() As String()
+        Return Program_run.Rows("TODO.omi", "select item_nam from todo_item where tree_key='node1' order by item_sort").Select(Function(r) CStr(r(0))).ToArray()
+    End Function
+
+    <Test>
+    Public Sub Items_are_added_edited_moved_copied_marked_checked_and_deleted()
+        Program_run.In_folder(AddressOf Item_work)
+    End Sub
+
+    Private Shared Sub Item_work()
+        Program_run.Answer("No")
+        Program_run.Step(Sub()
+                             Click(Main.Tb_todo)
+                             Click_node(Node(MSG.MSG47))
+                             Click(Main.l_add)
+                             Type_into_cell("Buy milk")
+                             Click(Main.l_add)
+                             Type_into_cell("Call Bob")
+                             Assert.That(Items_in_file(), [Is].EqualTo({"Buy milk", "Call Bob"}))
+                         End Sub)
+        Program_run.Step(Sub()
+                             Select_cell(4, 1)
+                             Click(Main.l_up)
+                             Assert.That(Item_names(), [Is].EqualTo({"Call Bob", "Buy milk"}))
+                             Assert.That(Items_in_file(), [Is].EqualTo({"Call Bob", "Buy milk"}))
+                             Select_cell(4, 1)
+                             Click(Main.l_copy)
+                             Assert.That(Items_in_file(), [Is].EqualTo({"Call Bob", "Buy milk", "Buy milk"}))
+                             Click(Main.l_line)
+                             Assert.That(Items_in_file(), [Is].EqualTo({"Call Bob", "Buy milk", "Buy milk", ""}))
+                         End Sub)
+        Program_run.Step(Sub()
+                             Select_cell(0, 0)
+                             Click(Main.ToolStripButton7)
+                             Assert.That(Program_run.Rows("TODO.omi", "select item_level from todo_item where item_nam='Call Bob'").Single()(0), [Is].EqualTo(7))
+                             Select_cell(4, 2)
+                             Click(Main.l_dell)
+                             Assert.That(Items_in_file(), [Is].EqualTo({"Call Bob", "Buy milk", ""}))
+                             Check_row(0)
+                         End Sub)
+        Program_run.Step(Sub()
+                             Assert.That(Item_names(), [Is].EqualTo({"Buy milk", ""}))
+                             Assert.That(Program_run.Rows("TODO.omi", "select item_nam,close_flg from todo_record where rec_day=2222").Single(), [Is].EqualTo({"Call Bob", True}))
+                             Click(Main.Tl_cflg)
+                             Assert.That(Item_names(), [Is].EqualTo({"Call Bob", "Buy milk", ""}))
+                         End Sub)
+        Start()
+        Assert.That(Program_run.Messages, [Is].EqualTo({MSG.MSG73}))
+    End Sub
+
+End Class
