@@ -10,6 +10,19 @@ Public Module Checker
         End Get
     End Property
 
+    ''' <summary>The tray icon's form, which also holds the timer.</summary>
+    Public ReadOnly Property Tray As start
+        Get
+            Return TODOchecker.My.MyProject.Forms.start
+        End Get
+    End Property
+
+    Public ReadOnly Property Version_dialog As Var
+        Get
+            Return TODOchecker.My.MyProject.Forms.Var
+        End Get
+    End Property
+
     Public Sub Start(ParamArray args() As String)
         Program_run.Run(AddressOf todomain.Main, TODOchecker.My.MyProject.Application, args)
     End Sub
@@ -67,6 +80,25 @@ Public Module Checker
     Public Sub Check_row(ByVal row As Integer)
         Select_cell(1, row)
         Raise(Main.DataGridView1, "OnCellContentClick", New DataGridViewCellEventArgs(1, row))
+    End Sub
+
+    ''' <summary>
+    ''' Opens the settings (edit), sets the mail tab to the mail server stand-in whose port is the
+    ''' test's data, with the mail of overdue items at start on or off, and saves (Button3, OK).
+    ''' </summary>
+    Public Sub Set_mail(ByVal overdue_mail As Boolean)
+        Program_run.Answer(Sub(f)
+                               Dim settings As kanri = CType(f, kanri)
+                               settings.TextBox9.Text = "me@example.com"
+                               settings.TextBox10.Text = "127.0.0.1"
+                               settings.TextBox5.Text = Program_run.Data
+                               settings.TextBox6.Text = "me"
+                               settings.TextBox7.Text = "secret"
+                               settings.CheckBox13.Checked = overdue_mail
+                               settings.Button3.PerformClick()
+                           End Sub)
+        Program_run.Answer("OK")
+        Click(Main.edit)
     End Sub
 
     ''' <summary>The names of the grid's items, in order.</summary>

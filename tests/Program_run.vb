@@ -14,20 +14,21 @@ Public Class Program_run
     ''' <summary>The texts of the message boxes that the program showed, in order.</summary>
     Public Shared ReadOnly Messages As New List(Of String)
     Private Shared ReadOnly Answers As New Queue(Of Object)
-    Private Shared ReadOnly Steps As New Queue(Of Action)
+    Private Shared ReadOnly Steps As New Queue(Of Tuple(Of Func(Of Boolean), Action))
     Private Shared Failure As Exception
     Private Shared In_step As Boolean
     Private Shared ReadOnly Handled As New HashSet(Of Form)
     Private Shared Started As Date
 
     ''' <summary>Runs body in a new AppDomain on a new empty folder, or on the given one.</summary>
-    Public Shared Function In_folder(ByVal body As CrossAppDomainDelegate, Optional ByVal folder As String = Nothing) As String
+    Public Shared Function In_folder(ByVal body As CrossAppDomainDelegate, Optional ByVal folder As String = Nothing, Optional ByVal data As String = Nothing) As String
         If folder Is Nothing Then folder = Path.Combine(Path.GetTempPath(), "todo_test_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         For Each file As String In Directory.GetFiles(TestContext.CurrentContext.TestDirectory)
             If file.EndsWith(".dll") OrElse file.EndsWith(".exe") Then IO.File.Copy(file, Path.Combine(folder, Path.GetFileName(file)), True)
         Next
         Dim domain As AppDomain = AppDomain.CreateDomain("program", Nothing, New AppDomainSetup With {.ApplicationBase = folder})
+        domain.SetData("data", data)
         ' The programs set the thread's culture, which would outlive their AppDomain.
         Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
         Try
@@ -38,6 +39,13 @@ Public Class Program_run
         End Try
         Return folder
     End Function
+
+    ''' <summary>What the test handed to In_folder for the program's AppDomain.</summary>
+    Public Shared ReadOnly Property Data As String
+        Get
+            Return CStr(AppDomain.CurrentDomain.GetData("data"))
+        End Get
+    End Property
 
     ''' <summary>The folder of the program in this AppDomain.</summary>
     Public Shared ReadOnly Property Folder As String
@@ -78,7 +86,12 @@ Public Class Program_run
     End Sub
 
     Public Shared Sub [Step](ByVal action As Action)
-        Steps.Enqueue(action)
+        Steps.Enqueue(Tuple.Create(Of Func(Of Boolean), Action)(Function() True, action))
+    End Sub
+
+    ''' <summary>A step that waits until the program has done what its condition asks.</summary>
+    Public Shared Sub Step_when(ByVal condition As Func(Of Boolean), ByVal action As Action)
+        Steps.Enqueue(Tuple.Create(condition, action))
     End Sub
 
     ''' <summary>
@@ -115,7 +128,11 @@ Public Class Program_run
 
     Private Shared Sub Next_step()
         In_step = True
-        If Steps.Count > 0 Then Steps.Dequeue()() Else Application.OpenForms(0).Close()
+        If Steps.Count = 0 Then
+            Application.OpenForms(0).Close()
+        ElseIf Steps.Peek().Item1.Invoke() Then
+            Steps.Dequeue().Item2.Invoke()
+        End If
         In_step = False
     End Sub
 

@@ -10,22 +10,33 @@ Module Sbaloon
     ''' Counts the named items of one task type (tree1_code) whose item_limit passes Due and that
     ''' have no closed record for the period key rec_day. Schedule items are also filtered by etc.
     ''' </summary>
-    Private Function Open_items(ByVal tree1_code As Integer, ByVal rec_day As String, ByVal Due As Func(Of Integer, Boolean), Optional ByVal etc As String = Nothing) As Integer
+    Private Function Open_items(ByVal tree1_code As Integer, ByVal rec_day As Integer, ByVal Due As Func(Of Integer, Boolean), Optional ByVal etc As String = Nothing) As Integer
         Dim n As Integer = 0
-        Bsql = "select item_code,tree_key,item_nam,item_limit from todo_item where tree_key in (select tree_key from todo_tree where tree1_code=" & tree1_code & ")"
-        If etc IsNot Nothing Then Bsql = Bsql & " and etc=" & Cheng(etc)
+        Bsql = "select item_code,tree_key,item_nam,item_limit from todo_item where tree_key in (select tree_key from todo_tree where tree1_code=?)"
+        Bcm.Parameters.Clear()
+        Bcm.Parameters.AddWithValue("@tree1_code", tree1_code)
+        If etc IsNot Nothing Then
+            Bsql = Bsql & " and etc=?"
+            Bcm.Parameters.AddWithValue("@etc", etc)
+        End If
         Bcm.CommandText = Bsql
         Brs = Bcm.ExecuteReader()
+        Bsql2 = "select close_flg from todo_record where item_code=? and rec_day=? and tree_key=?"
+        Bcm2.CommandText = Bsql2
         Do While Brs.Read
             If Brs.Item(2) <> "" AndAlso Due(Brs.Item(3)) Then
-                Bsql2 = "select close_flg from todo_record where item_code=" & Brs.Item(0) & " and rec_day=" & rec_day & " and tree_key=" & Cheng(Brs.Item(1))
-                Bcm2.CommandText = Bsql2
+                Bcm2.Parameters.Clear()
+                Bcm2.Parameters.AddWithValue("@item_code", Brs.Item(0))
+                Bcm2.Parameters.AddWithValue("@rec_day", rec_day)
+                Bcm2.Parameters.AddWithValue("@tree_key", Brs.Item(1))
                 Brs2 = Bcm2.ExecuteReader()
                 If Brs2.Read() = False OrElse Brs2.Item(0) = False Then n = n + 1
                 Brs2.Close()
             End If
         Loop
         Brs.Close()
+        Bcm.Parameters.Clear()
+        Bcm2.Parameters.Clear()
         Return n
     End Function
 
@@ -37,18 +48,18 @@ Module Sbaloon
         Brs.Close()
     End Function
 
-    Private Function Week_key() As String
+    Private Function Week_key() As Integer
         Return DatePart("yyyy", Today) * 100 + DatePart("ww", Today)
     End Function
 
-    Private Function Month_key() As String
-        Return CStr(Today.Year) & Format(Today.Month, "00")
+    Private Function Month_key() As Integer
+        Return Today.Year * 100 + Today.Month
     End Function
 
     '期限切れ: My TODO due within i days, and this week's and month's tasks whose day has come
     Public Sub SBaloon_Help(i As Integer)
         Dim Sday2 As Date = DateAdd("d", i, Today)
-        S1 = Open_items(1, "2222", Function(limit) limit <> 0 AndAlso DateDiff("d", Sday2, IChengS(limit)) <= 0) _
+        S1 = Open_items(1, 2222, Function(limit) limit <> 0 AndAlso DateDiff("d", Sday2, IChengS(limit)) <= 0) _
             + Open_items(3, Week_key(), Function(limit) limit <> 0 AndAlso limit <= Weekday(Today)) _
             + Open_items(4, Month_key(), Function(limit) limit <> 0 AndAlso limit <= DatePart("d", Today))
     End Sub
@@ -56,7 +67,7 @@ Module Sbaloon
     '期限間近: My TODO due after today and within i days
     Public Sub SBaloon_Help2(i As Integer)
         Dim Sday2 As Date = DateAdd("d", i, Today)
-        S2 = Open_items(1, "2222", Function(limit) limit <> 0 AndAlso DateDiff("d", Today, IChengS(limit)) > 0 AndAlso DateDiff("d", Sday2, IChengS(limit)) <= 0)
+        S2 = Open_items(1, 2222, Function(limit) limit <> 0 AndAlso DateDiff("d", Today, IChengS(limit)) > 0 AndAlso DateDiff("d", Sday2, IChengS(limit)) <= 0)
     End Sub
 
     Public Sub SBaloon_Help3()
