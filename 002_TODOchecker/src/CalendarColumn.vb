@@ -25,9 +25,10 @@ Public Class CalendarCell
         End Get
     End Property
 
+    ' The text box cell's own InitializeEditingControl would put a text box in the picker's place.
     Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, ByVal dataGridViewCellStyle As DataGridViewCellStyle)
-        MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
         Dim picker As CalendarEditingControl = CType(DataGridView.EditingControl, CalendarEditingControl)
+        picker.EditingControlDataGridView = DataGridView
         ' A cell that holds no date (a week or month key) opens the picker on today.
         If IsDate(Value) Then picker.Value = CDate(Value) Else picker.Value = Today
     End Sub
