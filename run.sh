@@ -13,18 +13,27 @@ seed_registry() {
     mkdir -p "$MONO_REGISTRY_PATH"
     cp -rn "$top/stubs/registry/." "$MONO_REGISTRY_PATH"
 }
+# The printer stand-in: cups with cups-pdf as the default printer, where cups is installed.
+printer() {
+    command -v cupsd >/dev/null || return 0
+    lpstat -r >/dev/null 2>&1 || cupsd
+    lpstat -p PDF >/dev/null 2>&1 || lpadmin -p PDF -E -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd 2>/dev/null
+    lpadmin -d PDF
+}
 case "$1" in
 test)
     dotnet build "$top/tests/Tests.vbproj" -nologo -v:q
     # The tests get a registry and a home folder of their own.
     export MONO_REGISTRY_PATH=$(mktemp -d) HOME=$(mktemp -d)
     seed_registry
+    printer
     xvfb-run -a -s "-screen 0 1400x1000x24" mono "$packages/nunit.consolerunner/3.16.3/tools/nunit3-console.exe" \
         "$top/tests/bin/Tests.dll" --inprocess --noresult
     ;;
 TODOchecker|todoadmin)
     export MONO_REGISTRY_PATH=${MONO_REGISTRY_PATH:-$HOME/.todochecker/registry}
     seed_registry
+    printer
     exec mono "$top/bin/$1.exe" "${@:2}"
     ;;
 *)

@@ -87,8 +87,7 @@ Public Module Checker
     ''' test's data, with the mail of overdue items at start on or off, and saves (Button3, OK).
     ''' </summary>
     Public Sub Set_mail(ByVal overdue_mail As Boolean)
-        Program_run.Answer(Sub(f)
-                               Dim settings As kanri = CType(f, kanri)
+        Program_run.Answer(Sub(settings As kanri)
                                settings.TextBox9.Text = "me@example.com"
                                settings.TextBox10.Text = "127.0.0.1"
                                settings.TextBox5.Text = Program_run.Data

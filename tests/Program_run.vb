@@ -80,9 +80,12 @@ Public Class Program_run
         Answers.Enqueue(button)
     End Sub
 
-    ''' <summary>Any other dialog is handed to this action, which fills it in and closes it.</summary>
-    Public Shared Sub Answer(ByVal dialog As Action(Of Form))
-        Answers.Enqueue(dialog)
+    ''' <summary>
+    ''' The next dialog of type T is handed to this action, which fills it in and closes it. A
+    ''' dialog of another type that opens before it, such as a progress box, is left to go by itself.
+    ''' </summary>
+    Public Shared Sub Answer(Of T As Form)(ByVal dialog As Action(Of T))
+        Answers.Enqueue(Tuple.Create(GetType(T), New Action(Of Form)(Sub(f) dialog(CType(f, T)))))
     End Sub
 
     Public Shared Sub [Step](ByVal action As Action)
@@ -115,11 +118,12 @@ Public Class Program_run
         Dim forms As Form() = Application.OpenForms.Cast(Of Form)().ToArray()
         If forms.Length = 0 Then Return
         Dim dialog As Form = forms.LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
-        If dialog IsNot Nothing Then
-            If Handled.Add(dialog) Then dialog.BeginInvoke(New Action(Sub() Attempt(Sub() Answer_dialog(dialog))))
-        ElseIf (Now - Started).TotalSeconds > 120 Then
-            Failure = New TimeoutException("The program did not end.")
+        If Failure IsNot Nothing OrElse (Now - Started).TotalSeconds > 120 Then
+            If Failure Is Nothing Then Failure = New TimeoutException("The program did not end.")
+            If dialog IsNot Nothing Then dialog.Close()
             Application.Exit()
+        ElseIf dialog IsNot Nothing Then
+            If Handled.Add(dialog) Then dialog.BeginInvoke(New Action(Sub() Attempt(Sub() Answer_dialog(dialog))))
         ElseIf Not In_step AndAlso forms(0).Visible Then
             In_step = True
             forms(0).BeginInvoke(New Action(Sub() Attempt(AddressOf Next_step)))
@@ -151,13 +155,19 @@ Public Class Program_run
         Dim text_field As FieldInfo = dialog.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
         If text_field IsNot Nothing Then
             Messages.Add(CStr(text_field.GetValue(dialog)))
-            ' A message box that the test did not expect takes its first button.
+            ' A message box that the test did not expect is declined (No or Cancel) where it can be.
             Dim button_text As String = If(Answers.Count > 0 AndAlso TypeOf Answers.Peek() Is String, CStr(Answers.Dequeue()), Nothing)
             Dim buttons As Button() = dialog.Controls.OfType(Of Button)().ToArray()
-            Dim chosen As Button = If(buttons.FirstOrDefault(Function(b) b.Text = button_text), buttons.First())
+            Dim chosen As Button = If(buttons.FirstOrDefault(Function(b) b.Text = button_text), If(buttons.FirstOrDefault(Function(b) b.Text = "No" OrElse b.Text = "Cancel"), buttons.First()))
             chosen.PerformClick()
-        ElseIf Answers.Count > 0 AndAlso TypeOf Answers.Peek() Is Action(Of Form) Then
-            CType(Answers.Dequeue(), Action(Of Form))(dialog)
+        ElseIf Answers.Count > 0 AndAlso TypeOf Answers.Peek() Is Tuple(Of Type, Action(Of Form)) Then
+            Dim answer As Tuple(Of Type, Action(Of Form)) = CType(Answers.Peek(), Tuple(Of Type, Action(Of Form)))
+            If answer.Item1.IsInstanceOfType(dialog) Then
+                Answers.Dequeue()
+                answer.Item2.Invoke(dialog)
+            Else
+                Handled.Remove(dialog)
+            End If
         Else
             Failure = New Exception("No answer for the dialog " & dialog.Name & " (" & dialog.Text & ").")
             dialog.Close()

@@ -20,7 +20,7 @@ Public Class Version_tests
     Private Shared Sub English_from_the_tray()
         Dim rows As String() = Nothing
         Program_run.Answer("No")
-        Program_run.Answer(Sub(f As Form) rows = Shows_version(f))
+        Program_run.Answer(Sub(f As Var) rows = Shows_version(f))
         Program_run.Step(Sub() Click(Tray.C_ver))
         Start()
         Assert.That(rows, [Is].EqualTo({"Software=" & MSG.Title, "Version=" & TODOchecker.My.MyProject.Application.Info.Version.ToString(), "Updated date=2025/05/05", "Author=" & MSG.Auther, "Contact=" & MSG.MailtoAdress}))
@@ -31,7 +31,7 @@ Public Class Version_tests
         Dim rows As String() = Nothing
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ja-JP")
         Program_run.Answer("No")
-        Program_run.Answer(Sub(f As Form) rows = Shows_version(f))
+        Program_run.Answer(Sub(f As Var) rows = Shows_version(f))
         Program_run.Step(Sub() Click(Main.ver))
         Start()
         Assert.That(rows(0), [Is].EqualTo("ソフトウェア名=" & MSG.Title))
@@ -50,7 +50,7 @@ Public Class Version_tests
         Program_run.Answer("No")
         Program_run.Step(Sub() Set_mail(False))
         Program_run.Step(Sub()
-                             Program_run.Answer(Sub(f As Form)
+                             Program_run.Answer(Sub(f As Var)
                                                     Version_dialog.TextBox3.Text = "Hanako"
                                                     Version_dialog.TextBox4.Text = "friend@example.com"
                                                     Version_dialog.Button4.PerformClick()

@@ -265,7 +265,7 @@ Partial Public Class todomain
 
         DataGridView1.DrawToBitmap(bmp, New Rectangle(0, 0, DataGridView1.Width, DataGridView1.Height))
 
-        bmp.Save(Temp_Directory_path & "\imagetmp.png")    ' 180328
+        bmp.Save(Picture_path())    ' 180328
         bmp.Dispose()
     End Sub
     ''' <summary>
@@ -276,7 +276,7 @@ Partial Public Class todomain
         Dim sw                  As Single, sh As Single, sc As Single
         Dim rect                As RectangleF
 
-        img = Image.FromFile(Temp_Directory_path & "\imagetmp.png")    ' 180328    
+        img = Image.FromFile(Picture_path())    ' 180328    
 
         sw = e.MarginBounds.Width / img.Width
         sh = e.MarginBounds.Height / img.Height
