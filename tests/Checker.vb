@@ -23,6 +23,11 @@ Public Module Checker
         End Get
     End Property
 
+    ''' <summary>The sticky notes on the screen, in the order they were shown.</summary>
+    Public Function Notes() As fusen()
+        Return TODOchecker.My.MyProject.Forms.fusen.OwnedForms.Cast(Of fusen)().ToArray()
+    End Function
+
     Public Sub Start(ParamArray args() As String)
         Program_run.Run(AddressOf todomain.Main, TODOchecker.My.MyProject.Application, args)
     End Sub

@@ -26,7 +26,7 @@ Module msga
         MSG5 = "The settings could not be written to the registry. Run this program as administrator."
         todoadmin.Text = "Startup settings"
         todoadmin.ToolStripStatusLabel1.Text = "Registry settings"
-        todoadmin.CheckBox1.Text = "Associate the extension (.omi) with the application"
+        todoadmin.CheckBox1.Text = "Associate .omi files with TODOchecker"
         todoadmin.Button1.Text = "Reset"
         todoadmin.Button2.Text = "Apply"
         todoadmin.RadioButton1.Text = "Do not change the startup file"
