@@ -33,4 +33,31 @@ Public Class Category_tests
         Assert.That(Program_run.Messages, [Is].EqualTo({MSG.MSG73, MSG.MSG5}))
     End Sub
 
+    <Test>
+    Public Sub A_folder_dragged_onto_another_moves_under_it()
+        Program_run.In_folder(AddressOf Drag_folder)
+    End Sub
+
+    Private Shared Sub Drag_folder()
+        Dim mouse As Process = Nothing
+        Program_run.Answer("No")
+        Program_run.Step(Sub()
+                             Click(Main.Tb_todo)
+                             For Each name As String In {"Home", "Work"}
+                                 Click_node(Node(MSG.MSG47))
+                                 Click(Main.t_add)
+                                 Main.TreeView1.Controls.OfType(Of TextBox)().Single().Text = name
+                                 Main.TreeView1.SelectedNode.EndEdit(False)
+                             Next
+                             Main.TreeView1.ExpandAll()
+                             mouse = Drag(On_screen(Node("Work")), On_screen(Node("Home")))
+                         End Sub)
+        Program_run.Step_when(Function() mouse.HasExited AndAlso Node("Work").Parent.Text = "Home",
+                              Sub()
+                                  Dim home_key As String = Node("Home").Name
+                                  Assert.That(Program_run.Rows("TODO.omi", "select ptree_key from todo_tree where tree_nam='Work'").Single()(0), [Is].EqualTo(home_key))
+                              End Sub)
+        Start()
+    End Sub
+
 End Class

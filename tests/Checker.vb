@@ -60,6 +60,37 @@ Public Module Checker
         If item.Owner IsNot Nothing Then Raise(item.Owner, "OnItemClicked", New ToolStripItemClickedEventArgs(item))
     End Sub
 
+    ''' <summary>
+    ''' Drags with the mouse from one point of the screen to another, as a user does, through
+    ''' xdotool on the X display; the program sees the events once the step that called this ends.
+    ''' </summary>
+    Public Function Drag(ByVal from_point As Point, ByVal to_point As Point) As Process
+        Return Process.Start("xdotool", String.Format("mousemove {0} {1} mousedown 1 sleep 0.2 mousemove {2} {1} sleep 0.2 mousemove {3} {4} sleep 0.3 mouseup 1", from_point.X, from_point.Y, from_point.X + 8, to_point.X, to_point.Y))
+    End Function
+
+    ''' <summary>The middle of a tree node on the screen.</summary>
+    Public Function On_screen(ByVal n As TreeNode) As Point
+        Return n.TreeView.PointToScreen(New Point(n.Bounds.X + n.Bounds.Width \ 2, n.Bounds.Y + n.Bounds.Height \ 2))
+    End Function
+
+    ''' <summary>A point of the calendar on the screen that shows the given day.</summary>
+    Public Function On_screen(ByVal day As Date) As Point
+        Dim calendar As MonthCalendar = Main.MonthCalendar1
+        For y As Integer = 0 To calendar.Height Step 2
+            For x As Integer = 0 To calendar.Width Step 2
+                Dim hit As MonthCalendar.HitTestInfo = calendar.HitTest(x, y)
+                If hit.HitArea = MonthCalendar.HitArea.Date AndAlso hit.Time.Date = day Then Return calendar.PointToScreen(New Point(x + 3, y + 3))
+            Next
+        Next
+        Throw New ArgumentException("The calendar does not show " & day.ToShortDateString())
+    End Function
+
+    ''' <summary>The middle of a cell of the grid on the screen.</summary>
+    Public Function On_screen(ByVal column As Integer, ByVal row As Integer) As Point
+        Dim cell As Rectangle = Main.DataGridView1.GetCellDisplayRectangle(column, row, False)
+        Return Main.DataGridView1.PointToScreen(New Point(cell.X + cell.Width \ 2, cell.Y + cell.Height \ 2))
+    End Function
+
     ''' <summary>A click on a category of the tree.</summary>
     Public Sub Click_node(ByVal n As TreeNode)
         Main.TreeView1.SelectedNode = n

@@ -54,4 +54,25 @@ Public Class Item_tests
         Assert.That(Program_run.Messages, [Is].EqualTo({MSG.MSG73}))
     End Sub
 
+    <Test>
+    Public Sub A_due_date_is_set_by_dropping_the_items_date_cell_on_the_calendar()
+        Program_run.In_folder(AddressOf Drop_on_the_calendar)
+    End Sub
+
+    Private Shared Sub Drop_on_the_calendar()
+        Dim due As Date = New Date(Today.Year, Today.Month, If(Today.Day = 20, 21, 20))
+        Dim mouse As Process = Nothing
+        Program_run.Answer("No")
+        Program_run.Step(Sub()
+                             Click(Main.Tb_todo)
+                             Click_node(Node(MSG.MSG47))
+                             Click(Main.l_add)
+                             Type_into_cell("Pay rent")
+                             mouse = Drag(On_screen(3, 0), On_screen(due))
+                         End Sub)
+        Program_run.Step_when(Function() mouse.HasExited AndAlso CStr(Main.DataGridView1.Item(3, 0).Value) <> "",
+                              Sub() Assert.That(Program_run.Rows("TODO.omi", "select item_limit from todo_item where item_nam='Pay rent'").Single()(0), [Is].EqualTo(CInt(due.ToString("yyyyMMdd")))))
+        Start()
+    End Sub
+
 End Class
