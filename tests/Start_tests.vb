@@ -19,4 +19,28 @@ Public Class Start_tests
         Assert.That(Program_run.Messages, [Is].EqualTo({MSG.MSG73}))
     End Sub
 
+    <Test>
+    Public Sub A_first_start_with_the_tutorial_then_a_start_with_another_file()
+        Dim folder As String = Program_run.In_folder(AddressOf With_tutorial)
+        IO.File.Copy(Path.Combine(folder, "TODO.omi"), Path.Combine(folder, "copy.omi"))
+        Program_run.In_folder(AddressOf With_file_argument, folder)
+    End Sub
+
+    Private Shared Sub With_tutorial()
+        Program_run.Answer("Yes")
+        Program_run.Step(Sub() Assert.That(Checker.Item_names(), [Has].Member("Let's add todays Plan.")))
+        Checker.Start()
+    End Sub
+
+    Private Shared Sub With_file_argument()
+        Dim other As String = Path.Combine(Program_run.Folder, "copy.omi")
+        Program_run.Rows("copy.omi", "update todo_item set item_nam='Only in the copy' where item_nam='Let''s set the mark.'")
+        Program_run.Step(Sub()
+                             Assert.That(Checker.Main.Text, [Is].EqualTo(MSG.Title & " - " & other))
+                             Assert.That(Checker.Item_names(), [Has].Member("Only in the copy"))
+                         End Sub)
+        Checker.Start(other)
+        Assert.That(Program_run.Messages, [Is].Empty)
+    End Sub
+
 End Class
