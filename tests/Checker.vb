@@ -65,7 +65,7 @@ Public Module Checker
     ''' xdotool on the X display; the program sees the events once the step that called this ends.
     ''' </summary>
     Public Function Drag(ByVal from_point As Point, ByVal to_point As Point) As Process
-        Return Process.Start("xdotool", String.Format("mousemove {0} {1} mousedown 1 sleep 0.2 mousemove {2} {1} sleep 0.2 mousemove {3} {4} sleep 0.3 mouseup 1", from_point.X, from_point.Y, from_point.X + 8, to_point.X, to_point.Y))
+        Return Process.Start("xdotool", String.Format("sleep 0.5 mousemove {0} {1} sleep 0.2 mousedown 1 sleep 0.2 mousemove {2} {1} sleep 0.2 mousemove {3} {4} sleep 0.3 mouseup 1", from_point.X, from_point.Y, from_point.X + 8, to_point.X, to_point.Y))
     End Function
 
     ''' <summary>The middle of a tree node on the screen.</summary>

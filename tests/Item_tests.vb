@@ -70,8 +70,23 @@ Public Class Item_tests
                              Type_into_cell("Pay rent")
                              mouse = Drag(On_screen(3, 0), On_screen(due))
                          End Sub)
-        Program_run.Step_when(Function() mouse.HasExited AndAlso CStr(Main.DataGridView1.Item(3, 0).Value) <> "",
-                              Sub() Assert.That(Program_run.Rows("TODO.omi", "select item_limit from todo_item where item_nam='Pay rent'").Single()(0), [Is].EqualTo(CInt(due.ToString("yyyyMMdd")))))
+        ' Mono now and then misses the start of a drag from a grid cell; the user then drags again.
+        Program_run.Step_when(Function()
+                                  If Not mouse.HasExited Then Return False
+                                  If CInt(Program_run.Rows("TODO.omi", "select item_limit from todo_item where item_nam='Pay rent'").Single()(0)) <> 0 Then Return True
+                                  mouse = Drag(On_screen(3, 0), On_screen(due))
+                                  Return False
+                              End Function,
+                              Sub()
+                                  Assert.That(Program_run.Rows("TODO.omi", "select item_limit from todo_item where item_nam='Pay rent'").Single()(0), [Is].EqualTo(CInt(due.ToString("yyyyMMdd"))))
+                                  Click(Main.l_add)
+                                  Type_into_cell("No date")
+                                  Click(Main.Tl_sort)
+                                  Assert.That(Item_names(), [Is].EqualTo({"No date", "Pay rent"}))
+                                  Select_cell(3, 1)
+                                  Click(Main.l_clear)
+                                  Assert.That(Program_run.Rows("TODO.omi", "select item_limit from todo_item where item_nam='Pay rent'").Single()(0), [Is].EqualTo(0))
+                              End Sub)
         Start()
     End Sub
 
