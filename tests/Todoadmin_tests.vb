@@ -36,6 +36,46 @@ Public Class Todoadmin_tests
     End Sub
 
     <Test>
+    Public Sub Apply_writes_the_association_and_the_startup_entry_and_reset_puts_the_choices_back()
+        Dim folder As String = Program_run.In_folder(AddressOf First_start)
+        Program_run.In_folder(AddressOf Apply_association_and_startup, folder)
+        Program_run.In_folder(AddressOf Apply_no_association, folder)
+    End Sub
+
+    Private Shared Function Registry_value(ByVal key As String, ByVal name As String) As Object
+        Return Microsoft.Win32.Registry.GetValue(key, name, Nothing)
+    End Function
+
+    Private Shared Sub Apply_association_and_startup()
+        Program_run.Step(Sub()
+                             Admin.CheckBox1.Checked = True
+                             Admin.RadioButton3.Checked = True
+                             Program_run.Answer("OK")
+                             Admin.Button2.PerformClick()
+                         End Sub)
+        Start_admin()
+        Assert.That(Registry_value("HKEY_CLASSES_ROOT\.omi", ""), [Is].EqualTo("omifile"))
+        Assert.That(CStr(Registry_value("HKEY_CLASSES_ROOT\omifile\Shell\Open\Command", "")), [Does].Contain("TODOchecker.exe"))
+        Assert.That(Registry_value("HKEY_CLASSES_ROOT\omifile\Shell\Open", ""), [Is].EqualTo(Global.todoadmin.msga.MSG4))
+        Assert.That(Registry_value("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", "TODOchecker"), [Is].EqualTo(Program_run.Folder & "\TODO.omi"))
+        Assert.That(Program_run.Messages, [Is].EqualTo({Global.todoadmin.msga.MSG3}))
+    End Sub
+
+    Private Shared Sub Apply_no_association()
+        Program_run.Step(Sub()
+                             Assert.That(Admin.CheckBox1.Checked And Admin.RadioButton3.Checked)
+                             Admin.Button1.PerformClick()
+                             Assert.That(Admin.RadioButton2.Checked And Not Admin.CheckBox1.Checked)
+                             Program_run.Answer("OK")
+                             Admin.Button2.PerformClick()
+                         End Sub)
+        Start_admin()
+        Assert.That(Registry_value("HKEY_CLASSES_ROOT\omifile\Shell\Open\Command", ""), [Is].Null)
+        Assert.That(Registry_value("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", "TODOchecker"), [Is].Null)
+        Assert.That(Program_run.Messages, [Is].EqualTo({Global.todoadmin.msga.MSG3}))
+    End Sub
+
+    <Test>
     Public Sub Without_TODOchecker_ini_it_warns_and_closes()
         Program_run.In_folder(AddressOf Warns_without_ini)
     End Sub
