@@ -8,6 +8,8 @@ top=$(cd "$(dirname "$0")" && pwd)
 packages=${NUGET_PACKAGES:-$HOME/.nuget/packages}
 # The code's paths are written with backslashes.
 export MONO_IOMAP=all
+# Mono's help viewer: the desktop's opener, as for web pages and documents.
+export MONO_HELP_VIEWER=${MONO_HELP_VIEWER:-xdg-open}
 # Mono's machine registry: a writable copy, outside the repository, of the seed in stubs/registry.
 seed_registry() {
     mkdir -p "$MONO_REGISTRY_PATH"

@@ -39,7 +39,7 @@ Public Class Category_tests
     End Sub
 
     Private Shared Sub Drag_folder()
-        Dim mouse As Process = Nothing
+        Dim mouse As Diagnostics.Process = Nothing
         Program_run.Answer("No")
         Program_run.Step(Sub()
                              Click(Main.Tb_todo)

@@ -28,6 +28,30 @@ Public Module Checker
         Return TODOchecker.My.MyProject.Forms.fusen.OwnedForms.Cast(Of fusen)().ToArray()
     End Function
 
+    ''' <summary>
+    ''' Puts in the place of the desktop's opener (xdg-open, also Mono's help viewer) a script that
+    ''' notes what it is asked to open, for the rest of this AppDomain's program run.
+    ''' </summary>
+    Public Sub Record_openings()
+        Dim bin As String = IO.Path.Combine(Program_run.Folder, "opener")
+        IO.Directory.CreateDirectory(bin)
+        Dim script As String = IO.Path.Combine(bin, "xdg-open")
+        IO.File.WriteAllText(script, "#!/bin/sh" & vbLf & "echo ""$1"" >> '" & IO.Path.Combine(bin, "opened.txt") & "'" & vbLf)
+        Diagnostics.Process.Start("chmod", "+x " & script).WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", bin & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", "xdg-open")
+    End Sub
+
+    ''' <summary>What the opener was asked to open, once it has noted as many things as expected.</summary>
+    Public Function Opened(ByVal expected As Integer) As String()
+        Dim record As String = IO.Path.Combine(Program_run.Folder, "opener", "opened.txt")
+        For i As Integer = 1 To 50
+            If IO.File.Exists(record) AndAlso IO.File.ReadAllLines(record).Length >= expected Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Return If(IO.File.Exists(record), IO.File.ReadAllLines(record), {})
+    End Function
+
     Public Sub Start(ParamArray args() As String)
         Program_run.Run(AddressOf todomain.Main, TODOchecker.My.MyProject.Application, args)
     End Sub
@@ -64,8 +88,8 @@ Public Module Checker
     ''' Drags with the mouse from one point of the screen to another, as a user does, through
     ''' xdotool on the X display; the program sees the events once the step that called this ends.
     ''' </summary>
-    Public Function Drag(ByVal from_point As Point, ByVal to_point As Point) As Process
-        Return Process.Start("xdotool", String.Format("sleep 0.5 mousemove {0} {1} sleep 0.2 mousedown 1 sleep 0.2 mousemove {2} {1} sleep 0.2 mousemove {3} {4} sleep 0.3 mouseup 1", from_point.X, from_point.Y, from_point.X + 8, to_point.X, to_point.Y))
+    Public Function Drag(ByVal from_point As Point, ByVal to_point As Point) As Diagnostics.Process
+        Return Diagnostics.Process.Start("xdotool", String.Format("sleep 0.5 mousemove {0} {1} sleep 0.2 mousedown 1 sleep 0.2 mousemove {2} {1} sleep 0.2 mousemove {3} {4} sleep 0.3 mouseup 1", from_point.X, from_point.Y, from_point.X + 8, to_point.X, to_point.Y))
     End Function
 
     ''' <summary>The middle of a tree node on the screen.</summary>
@@ -97,9 +121,9 @@ Public Module Checker
         Raise(Main.TreeView1, "OnNodeMouseClick", New TreeNodeMouseClickEventArgs(n, MouseButtons.Left, 1, 0, 0))
     End Sub
 
-    ''' <summary>Edits the name of the last item (Nam), types text into it and ends the edit.</summary>
-    Public Sub Type_into_cell(ByVal text As String)
-        Select_cell(4, Main.DataGridView1.Rows.Count - 1)
+    ''' <summary>Edits a column of the last item (Nam), types text into it and ends the edit.</summary>
+    Public Sub Type_into_cell(ByVal text As String, Optional ByVal column As Integer = 4)
+        Select_cell(column, Main.DataGridView1.Rows.Count - 1)
         Click(Main.l_nam)
         Main.DataGridView1.EditingControl.Text = text
         Main.DataGridView1.EndEdit()

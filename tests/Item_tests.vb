@@ -61,7 +61,7 @@ Public Class Item_tests
 
     Private Shared Sub Drop_on_the_calendar()
         Dim due As Date = New Date(Today.Year, Today.Month, If(Today.Day = 20, 21, 20))
-        Dim mouse As Process = Nothing
+        Dim mouse As Diagnostics.Process = Nothing
         Program_run.Answer("No")
         Program_run.Step(Sub()
                              Click(Main.Tb_todo)

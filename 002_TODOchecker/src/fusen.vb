@@ -720,7 +720,7 @@ Public Class fusen
             '"" or http処置
         End If
 
-        System.Diagnostics.Process.Start(adr)
+        Process.Start(adr)
 
         On Error GoTo 0
         Exit Sub

@@ -115,15 +115,13 @@ Partial Public Class todomain
     Private Sub Tl_start_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tl_start.Click
         Dim TempNo As Integer
         Dim TempS As String
-        Dim Myprocess As New System.Diagnostics.Process()
         On Error GoTo ERRORSUB
         ' A missing selection, an empty link cell or a failed launch all end in the MSG33 warning.
         TempNo = DataGridView1.SelectedCells(0).RowIndex() '選択行取得
         TempS = DataGridView1.Item(5, TempNo).Value
         ' Any value containing "@" is treated as a mail address and opened through mailto:.
         If TempS.IndexOf("@") >= 0 Then TempS = "mailto:" & TempS
-        Myprocess.StartInfo.FileName = TempS
-        Myprocess.Start()
+        Process.Start(TempS)
         On Error GoTo 0
         Exit Sub
 ERRORSUB:
