@@ -160,6 +160,14 @@ Public Module Checker
         Click(Main.edit)
     End Sub
 
+    ''' <summary>The next file dialog (Mono's own form) takes this path and its Save or Open button.</summary>
+    Public Sub Choose_file(ByVal file_name As String)
+        Program_run.Answer(Sub(f As Form)
+                               f.Controls.OfType(Of ComboBox)().Last(Function(c) c.GetType() Is GetType(ComboBox)).Text = file_name
+                               f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+                           End Sub)
+    End Sub
+
     ''' <summary>The names of the grid's items, in order.</summary>
     Public Function Item_names() As String()
         Return Main.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(4).Value)).ToArray()

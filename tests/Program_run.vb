@@ -118,6 +118,8 @@ Public Class Program_run
         Dim forms As Form() = Application.OpenForms.Cast(Of Form)().ToArray()
         If forms.Length = 0 Then Return
         Dim dialog As Form = forms.LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
+        ' A dialog such as a file dialog may be shown again later: it is answered anew each time.
+        Handled.RemoveWhere(Function(f) Not f.Visible)
         If Failure IsNot Nothing OrElse (Now - Started).TotalSeconds > 120 Then
             If Failure Is Nothing Then Failure = New TimeoutException("The program did not end.")
             If dialog IsNot Nothing Then dialog.Close()
