@@ -115,17 +115,26 @@ Public Class Program_run
     ' The timer only posts the work to the message loop, so that a step or an answer that opens
     ' a dialog of its own does not hold up the timer that answers that dialog.
     Private Shared Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
+        Attempt(AddressOf Look)
+    End Sub
+
+    Private Shared Sub Look()
         Dim forms As Form() = Application.OpenForms.Cast(Of Form)().ToArray()
-        If forms.Length = 0 Then Return
+        ' A program that failed with every window gone is ended here.
+        If forms.Length = 0 Then
+            If Failure IsNot Nothing Then Application.ExitThread()
+            Return
+        End If
         Dim dialog As Form = forms.LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
-        ' A dialog such as a file dialog may be shown again later: it is answered anew each time.
-        Handled.RemoveWhere(Function(f) Not f.Visible)
         If Failure IsNot Nothing OrElse (Now - Started).TotalSeconds > 120 Then
             If Failure Is Nothing Then Failure = New TimeoutException("The program did not end.")
             If dialog IsNot Nothing Then dialog.Close()
             Application.Exit()
         ElseIf dialog IsNot Nothing Then
-            If Handled.Add(dialog) Then dialog.BeginInvoke(New Action(Sub() Attempt(Sub() Answer_dialog(dialog))))
+            If Handled.Add(dialog) Then dialog.BeginInvoke(New Action(Sub()
+                                                                         Attempt(Sub() Answer_dialog(dialog))
+                                                                         Handled.Remove(dialog)
+                                                                     End Sub))
         ElseIf Not In_step AndAlso forms(0).Visible Then
             In_step = True
             forms(0).BeginInvoke(New Action(Sub() Attempt(AddressOf Next_step)))
@@ -167,8 +176,6 @@ Public Class Program_run
             If answer.Item1.IsInstanceOfType(dialog) Then
                 Answers.Dequeue()
                 answer.Item2.Invoke(dialog)
-            Else
-                Handled.Remove(dialog)
             End If
         Else
             Failure = New Exception("No answer for the dialog " & dialog.Name & " (" & dialog.Text & ").")

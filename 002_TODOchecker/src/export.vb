@@ -88,10 +88,12 @@ Public Class export
         End If
 
         '期間設定初期値は当日
-        MonthCalendar1.SetDate(Today)
+        ' The days are set before the calendars: Mono raises DateChanged even for the day already
+        ' selected, and the handlers compare the new day with these.
         expSDay = Today
-        MonthCalendar2.SetDate(Today)
+        MonthCalendar1.SetDate(Today)
         expEDay = Today
+        MonthCalendar2.SetDate(Today)
     End Sub
 
     '出力ボタンクリック時処理

@@ -12,6 +12,10 @@ Namespace System.Data.OleDb
         ' several connections of one program read and write the same file at once.
         Private Shared ReadOnly Shared_files As New Dictionary(Of String, SqliteConnection)
         Private Shared ReadOnly Users As New Dictionary(Of String, Integer)
+
+        Shared Sub New()
+            SqliteFunction.RegisterFunction(GetType(Date_text))
+        End Sub
         Private File_key As String
         Public Property ConnectionString As String
 
@@ -65,14 +69,17 @@ Namespace System.Data.OleDb
         Public Property Connection As OleDbConnection
         Public ReadOnly Property Parameters As New OleDbParameterCollection
 
-        ' Jet's SQL as SQLite takes it: true and false are -1 and 0, and a memo column keeps its
-        ' text as it is written (SQLite would turn '0123' in a column of that name into 123).
+        ' Jet's SQL as SQLite takes it: true and false are -1 and 0; a memo column keeps its text as
+        ' it is written (SQLite would turn '0123' in a column of that name into 123); and a date
+        ' column compared with like is the date's text in the system's short date format, as Jet
+        ' gives it (finish_date, the only date column, is the one so compared).
         Private Function Sqlite_command() As SqliteCommand
             Dim parts() As String = Split(CommandText, "'")
             For i As Integer = 0 To UBound(parts) Step 2
                 parts(i) = Regex.Replace(parts(i), "\btrue\b", "-1", RegexOptions.IgnoreCase)
                 parts(i) = Regex.Replace(parts(i), "\bfalse\b", "0", RegexOptions.IgnoreCase)
                 parts(i) = Regex.Replace(parts(i), "\bmemo\b", "text", RegexOptions.IgnoreCase)
+                parts(i) = Regex.Replace(parts(i), "\b(finish_date)(\s+like\b)", "jet_date_text($1)$2", RegexOptions.IgnoreCase)
             Next
             Dim command As SqliteCommand = Connection.Sqlite.CreateCommand()
             command.CommandText = Join(parts, "'")
@@ -91,6 +98,19 @@ Namespace System.Data.OleDb
         Public Function ExecuteReader() As OleDbDataReader
             Dim command As SqliteCommand = Sqlite_command()
             Return New OleDbDataReader(command, command.ExecuteReader())
+        End Function
+    End Class
+
+    <SqliteFunction(Name:="jet_date_text", Arguments:=1, FuncType:=FunctionType.Scalar)>
+    Friend Class Date_text
+        Inherits SqliteFunction
+
+        Public Overrides Function Invoke(ByVal args() As Object) As Object
+            Dim day As Date
+            If TypeOf args(0) Is String AndAlso Date.TryParse(CStr(args(0)), CultureInfo.CurrentCulture, DateTimeStyles.None, day) Then
+                Return day.ToString(CultureInfo.InstalledUICulture.DateTimeFormat.ShortDatePattern, CultureInfo.InstalledUICulture)
+            End If
+            Return args(0)
         End Function
     End Class
 
