@@ -40,4 +40,68 @@ Public Class Note_tests
         Assert.That(Program_run.Messages, [Is].EqualTo({MSG.MSG73}))
     End Sub
 
+    <Test>
+    Public Sub A_notes_record_buttons_size_wheel_and_move()
+        Program_run.In_folder(AddressOf Note_details)
+    End Sub
+
+    Private Shared Function Note_row(ByVal columns As String) As Object()
+        Return Program_run.Rows("TODO.omi", "select " & columns & " from todo_fusen").Single()
+    End Function
+
+    Private Shared Sub Note_details()
+        Dim mouse As Diagnostics.Process = Nothing
+        Dim first_place As Point
+        Record_openings()
+        Program_run.Answer("No")
+        Program_run.Step(Sub()
+                             Click(Tray.Cfu_todo)
+                             Dim note As fusen = Notes().Single()
+                             note.TextBox1.Text = "Read the news"
+                             Raise(note, "OnDeactivate", EventArgs.Empty)
+                             ' Its record: the back (B), written and saved by turning it over again (F).
+                             note.Button1.PerformClick()
+                             Assert.That(note.TextBox2.Visible)
+                             note.TextBox2.Text = "http://localhost/news"
+                             note.Button1.PerformClick()
+                             Assert.That(Program_run.Rows("TODO.omi", "select hy_nam from todo_record where item_nam='Read the news'").Single()(0), [Is].EqualTo("http://localhost/news"))
+                             note.Button4.PerformClick()
+                             Assert.That(Clipboard.GetText(), [Is].EqualTo("http://localhost/news"))
+                             note.Button5.PerformClick()
+                             Assert.That(Opened(1), [Is].EqualTo({"http://localhost/news"}))
+                             ' Its colour, from the colour dialog.
+                             Program_run.Answer(Sub(f As Form) f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick())
+                             note.Button3.PerformClick()
+                             Assert.That(Note_row("etc")(0), [Is].EqualTo(ColorTranslator.ToOle(note.Label1.BackColor)))
+                             ' Its size, kept, and made the default for new notes.
+                             note.Height = 150
+                             Raise(note, "OnResizeEnd", EventArgs.Empty)
+                             Assert.That(Note_row("window_hight")(0), [Is].EqualTo(150))
+                             Click(note.Cfu_dvalue)
+                             Assert.That(define.Fusen_Dheight, [Is].EqualTo(150))
+                             ' The wheel makes every note more or less transparent.
+                             Dim opacity As Double = note.Opacity
+                             Raise(note, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 0, 0, -120))
+                             Assert.That(note.Opacity, [Is].EqualTo(opacity - 0.12).Within(0.01))
+                             Raise(note, "OnDeactivate", EventArgs.Empty)
+                             Assert.That(note.TextBox2.Visible, [Is].False)
+                             first_place = note.Location
+                             mouse = Drag(note.Label1.PointToScreen(New Point(10, 10)), note.Label1.PointToScreen(New Point(110, 60)))
+                         End Sub)
+        ' A note is moved by dragging its title, and its place is kept where it is dropped.
+        Program_run.Step_when(Function()
+                                  If Not mouse.HasExited Then Return False
+                                  If Notes().Single().Location <> first_place Then Return True
+                                  Dim label As Label = Notes().Single().Label1
+                                  mouse = Drag(label.PointToScreen(New Point(10, 10)), label.PointToScreen(New Point(110, 60)))
+                                  Return False
+                              End Function,
+                              Sub()
+                                  Dim note As fusen = Notes().Single()
+                                  Assert.That(Note_row("window_top,window_left"), [Is].EqualTo({note.Top, note.Left}))
+                              End Sub)
+        Start()
+        Assert.That(Program_run.Messages, [Is].EqualTo({MSG.MSG73}))
+    End Sub
+
 End Class
