@@ -29,8 +29,13 @@ test)
     export MONO_REGISTRY_PATH=$(mktemp -d) HOME=$(mktemp -d)
     seed_registry
     printer
-    xvfb-run -a -s "-screen 0 1400x1000x24" mono "$packages/nunit.consolerunner/3.16.3/tools/nunit3-console.exe" \
-        "$top/tests/bin/Tests.dll" --inprocess --noresult
+    console="$packages/nunit.consolerunner/3.16.3/tools/nunit3-console.exe"
+    tests() { xvfb-run -a -s "-screen 0 1400x1000x24" "$@" --inprocess --noresult; }
+    # The timer's tests run with the clock set to just before 09:00 (see tests/Timer_tests.vb).
+    status=0
+    tests mono "$console" "$top/tests/bin/Tests.dll" --where "cat != Clock" || status=$?
+    tests faketime -f "@$(date +%F) 08:59:57" mono "$console" "$top/tests/bin/Tests.dll" --where "cat == Clock" || status=$?
+    exit $status
     ;;
 TODOchecker|todoadmin)
     export MONO_REGISTRY_PATH=${MONO_REGISTRY_PATH:-$HOME/.todochecker/registry}

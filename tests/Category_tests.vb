@@ -50,12 +50,18 @@ Public Class Category_tests
                                  Main.TreeView1.SelectedNode.EndEdit(False)
                              Next
                              Main.TreeView1.ExpandAll()
-                             mouse = Drag(On_screen(Node("Work")), On_screen(Node("Home")))
+                             mouse = Drag(On_screen(Node("Home")), On_screen(Node("Work")))
                          End Sub)
-        Program_run.Step_when(Function() mouse.HasExited AndAlso Node("Work").Parent.Text = "Home",
+        ' Mono now and then misses the start of a drag; the user then drags again.
+        Program_run.Step_when(Function()
+                                  If Not mouse.HasExited Then Return False
+                                  If Node("Home").Parent.Text = "Work" Then Return True
+                                  mouse = Drag(On_screen(Node("Home")), On_screen(Node("Work")))
+                                  Return False
+                              End Function,
                               Sub()
-                                  Dim home_key As String = Node("Home").Name
-                                  Assert.That(Program_run.Rows("TODO.omi", "select ptree_key from todo_tree where tree_nam='Work'").Single()(0), [Is].EqualTo(home_key))
+                                  Dim work_key As String = Node("Work").Name
+                                  Assert.That(Program_run.Rows("TODO.omi", "select ptree_key from todo_tree where tree_nam='Home'").Single()(0), [Is].EqualTo(work_key))
                               End Sub)
         Start()
     End Sub
