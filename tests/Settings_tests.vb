@@ -26,6 +26,8 @@ Public Class Settings_tests
                          End Sub)
         Start()
         Assert.That(Program_run.Messages.Last(), [Does].StartWith(MSG.MSG65).Or.StartWith(MSG.MSG66))
+        ' Closing writes the day's closing record (the second daily task).
+        Assert.That(Program_run.Rows("TODO.omi", "select count(*) from todo_record where item_nam='" & MSG.MSG70 & "' and rec_day=" & text_cheng.DChengI(Today)).Single()(0), [Is].EqualTo(1))
     End Sub
 
     Private Shared Sub Settings_are_back()

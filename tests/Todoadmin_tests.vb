@@ -40,6 +40,7 @@ Public Class Todoadmin_tests
         Dim folder As String = Program_run.In_folder(AddressOf First_start)
         Program_run.In_folder(AddressOf Apply_association_and_startup, folder)
         Program_run.In_folder(AddressOf Apply_no_association, folder)
+        Program_run.In_folder(AddressOf Another_startup_file_is_left_alone, folder)
     End Sub
 
     Private Shared Function Registry_value(ByVal key As String, ByVal name As String) As Object
@@ -59,6 +60,15 @@ Public Class Todoadmin_tests
         Assert.That(Registry_value("HKEY_CLASSES_ROOT\omifile\Shell\Open", ""), [Is].EqualTo(Global.todoadmin.msga.MSG4))
         Assert.That(Registry_value("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", "TODOchecker"), [Is].EqualTo(Program_run.Folder & "\TODO.omi"))
         Assert.That(Program_run.Messages, [Is].EqualTo({Global.todoadmin.msga.MSG3}))
+    End Sub
+
+    Private Shared Sub Another_startup_file_is_left_alone()
+        Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", "TODOchecker", "/elsewhere/other.omi")
+        Program_run.Step(Sub() Assert.That(Admin.RadioButton1.Checked And Not Admin.CheckBox1.Enabled))
+        Start_admin()
+        Using run As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
+            run.DeleteValue("TODOchecker")
+        End Using
     End Sub
 
     Private Shared Sub Apply_no_association()
