@@ -144,9 +144,10 @@ Public Module Checker
 
     ''' <summary>
     ''' Opens the settings (edit), sets the mail tab to the mail server stand-in whose port is the
-    ''' test's data, with the mail of overdue items at start on or off, and saves (Button3, OK).
+    ''' test's data, with the mail of overdue items at start and the reminder mail on or off, and
+    ''' saves (Button3, OK).
     ''' </summary>
-    Public Sub Set_mail(ByVal overdue_mail As Boolean)
+    Public Sub Set_mail(ByVal overdue_mail As Boolean, Optional ByVal reminder_mail As Boolean = False)
         Program_run.Answer(Sub(settings As kanri)
                                settings.TextBox9.Text = "me@example.com"
                                settings.TextBox10.Text = "127.0.0.1"
@@ -154,6 +155,7 @@ Public Module Checker
                                settings.TextBox6.Text = "me"
                                settings.TextBox7.Text = "secret"
                                settings.CheckBox13.Checked = overdue_mail
+                               settings.CheckBox12.Checked = reminder_mail
                                settings.Button3.PerformClick()
                            End Sub)
         Program_run.Answer("OK")

@@ -21,17 +21,7 @@ Public Class Timer_tests
         ' The first step waits for 09:00; run.sh starts the clock a few seconds before.
         Program_run.Step_when(Function() TimeOfDay.Hour * 100 + TimeOfDay.Minute = 900,
                          Sub()
-                             Program_run.Answer(Sub(f As kanri)
-                                                    f.TextBox9.Text = "me@example.com"
-                                                    f.TextBox10.Text = "127.0.0.1"
-                                                    f.TextBox5.Text = Program_run.Data
-                                                    f.TextBox6.Text = "me"
-                                                    f.TextBox7.Text = "secret"
-                                                    f.CheckBox12.Checked = True
-                                                    f.Button3.PerformClick()
-                                                End Sub)
-                             Program_run.Answer("OK")
-                             Click(Main.edit)
+                             Set_mail(False, True)
                              Click_node(Node(MSG.MSG64))
                              Click(Main.l_add)
                              Type_into_cell("Dentist")
