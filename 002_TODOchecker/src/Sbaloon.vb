@@ -103,8 +103,8 @@ Module Sbaloon
     End Sub
 
     ''' <summary>
-    ''' Sends a mail through the mail settings, as start.Mail_send does, and shows MSG.SMSG7 when
-    ''' it fails. Returns whether it was sent.
+    ''' Sends a mail through the mail settings (Mail_smtp, Mail_port, Mail_user, Mail_password,
+    ''' Mail_timeout) and shows MSG.SMSG7 when it fails. Returns whether it was sent.
     ''' </summary>
     Public Function Send_mail(ByVal mail_to As String, ByVal subject As String, ByVal body As String) As Boolean
         Try

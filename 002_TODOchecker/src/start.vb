@@ -958,28 +958,9 @@ E_rtn:
 
     'メールの送信
     Private Sub Mail_send()
-        ' The mail goes from Mail_adress to itself, and Smtp.Timeout is in milliseconds. Any
-        ' failure is caught and shown as MSG.SMSG7, so the timer tick goes on.
-        Try
-            '差出人, 宛先, 件名
-
-            Dim mailmsg As System.Net.Mail.MailMessage = New System.Net.Mail.MailMessage(Mail_adress, Mail_adress, MSG.LMSG1, "")
-            '本文(テキスト):
-            mailmsg.Body = vbCrLf & MSG.SMSG12 & vbCrLf & vbCrLf & Help_Text7
-
-            'SMTPサーバーを指定してSmtpClientオブジェクト作成
-            Dim Smtp As New System.Net.Mail.SmtpClient(Mail_smtp, Mail_port)
-            Smtp.DeliveryMethod = System.Net.Mail.SmtpDeliveryMethod.Network
-            Smtp.Credentials = New System.Net.NetworkCredential(Mail_user, Mail_password)
-            Smtp.Timeout = Mail_timeout
-
-            'メール送信
-            Smtp.Send(mailmsg)
-
-        Catch ex As Exception
-            'エラーが発生したときにはエラーメッセージを表示する
-            MsgBox(MSG.SMSG7, MsgBoxStyle.Exclamation, MSG.Warning)
-        End Try
+        ' The mail goes from Mail_adress to itself; a failure shows MSG.SMSG7, so the timer tick
+        ' goes on.
+        Sbaloon.Send_mail(Mail_adress, MSG.LMSG1, vbCrLf & MSG.SMSG12 & vbCrLf & vbCrLf & Help_Text7)
     End Sub
     Public Sub C_fusen_Click(sender As Object, e As EventArgs) Handles C_fusen.Click
         '付箋の表示
