@@ -18,8 +18,10 @@ seed_registry() {
 # The printer stand-in: cups with cups-pdf as the default printer, where cups is installed.
 printer() {
     command -v cupsd >/dev/null || return 0
-    lpstat -r >/dev/null 2>&1 || cupsd
-    lpstat -p PDF >/dev/null 2>&1 || lpadmin -p PDF -E -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd 2>/dev/null
+    # lpstat -r answers 0 whether or not the scheduler runs; its text tells.
+    lpstat -r 2>/dev/null | grep -q "is running" || cupsd
+    for i in $(seq 50); do lpstat -r 2>/dev/null | grep -q "is running" && break; sleep 0.1; done
+    lpstat -p PDF >/dev/null 2>&1 || lpadmin -p PDF -E -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd
     lpadmin -d PDF
 }
 case "$1" in
