@@ -30,7 +30,7 @@ test)
     # The tests get a registry and a home folder of their own.
     export MONO_REGISTRY_PATH=$(mktemp -d) HOME=$(mktemp -d)
     seed_registry
-    printer
+    printer || echo "run.sh: the printer stand-in (cups-pdf) could not be set up" >&2
     console="$packages/nunit.consolerunner/3.16.3/tools/nunit3-console.exe"
     tests() { xvfb-run -a -s "-screen 0 1400x1000x24" "$@" --inprocess --noresult; }
     # The timer's tests run with the clock set to just before 09:00 (see tests/Timer_tests.vb).
@@ -42,7 +42,7 @@ test)
 TODOchecker|todoadmin)
     export MONO_REGISTRY_PATH=${MONO_REGISTRY_PATH:-$HOME/.todochecker/registry}
     seed_registry
-    printer
+    printer || echo "run.sh: the printer stand-in (cups-pdf) could not be set up" >&2
     exec mono "$top/bin/$1.exe" "${@:2}"
     ;;
 *)
