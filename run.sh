@@ -19,8 +19,9 @@ seed_registry() {
 printer() {
     command -v cupsd >/dev/null || return 0
     # lpstat -r answers 0 whether or not the scheduler runs; its text tells.
-    lpstat -r 2>/dev/null | grep -q "is running" || cupsd
-    for i in $(seq 50); do lpstat -r 2>/dev/null | grep -q "is running" && break; sleep 0.1; done
+    running() { lpstat -r 2>/dev/null | grep -q "is running"; }
+    running || cupsd
+    for i in $(seq 50); do running && break; sleep 0.1; done
     lpstat -p PDF >/dev/null 2>&1 || lpadmin -p PDF -E -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd
     lpadmin -d PDF
 }
