@@ -29,9 +29,12 @@ Public Class Report_tests
                              Export_to(report)
                              Click(Main.Tf_report)
                              Assert.That(File.ReadAllText(report), [Does].Contain("Mow the lawn"))
+                             ' Compare with last year: a task finished a year and three days ago.
+                             Program_run.Rows("TODO.omi", "insert into todo_record values(9999,2222,'node1','Todo',9999,'Paint the fence',true,'','" & Today.AddYears(-1).AddDays(3).ToString("yyyy\/MM\/dd") & "',null)")
                              Click(Main.Tf_Lastreport)
                              Assert.That(Opened(2)(0), [Is].EqualTo(report))
                              Assert.That(Opened(2)(1), [Does].EndWith("temp.txt"))
+                             Assert.That(File.ReadAllText(Opened(2)(1)), [Does].Contain("Paint the fence"))
                          End Sub)
         Start()
     End Sub

@@ -174,13 +174,15 @@ ERRORSUB:
         FileOpen(1, TempT2day, OpenMode.Output, OpenAccess.Write)
 
         Empty_flg = True
+        If Japan_flg = False Then
+            System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo(CultureS)
+        End If
         ''-------------------------------------''
         While DateDiff(DateInterval.Day, TempToday, F_day) >= 0 '最終日を越えるまで繰り返し
             ''-------------------------------------''
 
             Dim F_day2 As Date '指定した日付
-            ' finish_date is matched with LIKE against this short-date text, so it only matches
-            ' dates stored in the current culture's short-date format.
+            ' finish_date is matched with LIKE against this short-date text, in the system's culture.
             F_day2 = FormatDateTime(TempToday, DateFormat.ShortDate)  '年月日に変換
             Dim search2 As String = DChengI(F_day2)
             sql = "select count(*) from todo_record where close_flg=true and finish_date like '%" & F_day2 & "%'"
@@ -266,6 +268,9 @@ ERRORSUB:
             TempToday = DateAdd(DateInterval.Day, 1, TempToday) 'サーチカレンダー
         End While
         ''-------------------------------------''
+        If Japan_flg = False Then
+            System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("ja-JP")
+        End If
 
         If Empty_flg = True Then PrintLine(1, EMSG19)
         FileClose(1)
