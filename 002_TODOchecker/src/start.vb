@@ -109,6 +109,8 @@ Public Class start
 
     Private Sub start_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         todomain.APT_close()
+        ' Mono's NotifyIcon does not join the components container, so it is disposed here.
+        NotifyIcon1.Dispose()
         Me.Dispose()
     End Sub
 

@@ -1,5 +1,6 @@
 ''' <summary>
-''' Two things that Windows does and Mono does not, which Print (Tl_print_Click) relies on.
+''' Two things that Windows does and Mono does not, which Print (Tl_print_Click) relies on, and
+''' one that Mono does and Windows does not, at the start.
 ''' </summary>
 Partial Public Class todomain
     Inherits System.Windows.Forms.Form
@@ -16,4 +17,10 @@ Partial Public Class todomain
     Private Shared Function Picture_path() As String
         Return (Temp_Directory_path & "\imagetmp.png").Replace("\"c, IO.Path.DirectorySeparatorChar)
     End Function
+
+    ' Windows raises no Shown for a form that Load has closed, as DB_connect does when the file
+    ' cannot be opened; Mono raises it on the disposed form.
+    Protected Overrides Sub OnShown(ByVal e As EventArgs)
+        If Not IsDisposed Then MyBase.OnShown(e)
+    End Sub
 End Class
