@@ -1,9 +1,11 @@
 ''' <summary>
-''' The item grid. Mono's DataGridView differs from .NET Framework's in three things that the grid's
-''' code relies on, and this class gives them as .NET does: Rows.Add fills a new row before it joins
-''' the grid, so that no CellValueChanged is raised; a click on a check box raises
-''' CurrentCellDirtyStateChanged; and a row removed while its cell's new value is being handled
-''' does not commit that value again.
+''' The item grid. Mono's DataGridView differs from .NET Framework's in things that the grid's code
+''' relies on, and this class gives them as .NET does: Rows.Add fills a new row before it joins the
+''' grid, so that no CellValueChanged is raised, and a number in a check box column reads as a
+''' Boolean (-1 checked); a click on a check box raises CurrentCellDirtyStateChanged; a row removed
+''' while its cell's new value is being handled does not commit that value again; a cell whose
+''' Selected is set is the only one selected; Return commits the edit before it moves on; and a new
+''' row fits its cells when AutoSizeRowsMode is AllCells.
 ''' </summary>
 Public Class DataGridView
     Inherits System.Windows.Forms.DataGridView
@@ -33,9 +35,53 @@ Public Class DataGridView
         Changing = cell
         Try
             MyBase.OnCellValueChanged(e)
+            If e.RowIndex < RowCount Then Fit(Rows(e.RowIndex))
         Finally
             Changing = outer
         End Try
+    End Sub
+
+    ' With MultiSelect off, .NET leaves only the cell whose Selected is set selected; Mono keeps
+    ' the cells selected before it as well.
+    Protected Overrides Sub OnCellStateChanged(ByVal e As DataGridViewCellStateChangedEventArgs)
+        If Not MultiSelect AndAlso e.Cell.Selected Then
+            For Each cell As DataGridViewCell In SelectedCells
+                If cell IsNot e.Cell Then cell.Selected = False
+            Next
+        End If
+        MyBase.OnCellStateChanged(e)
+    End Sub
+
+    ' .NET commits the edit before Return moves to the next row, and does not move when the commit
+    ' has rebuilt the rows; Mono moves first, to a row that the commit may have taken away.
+    Protected Overrides Function ProcessDataGridViewKey(ByVal e As KeyEventArgs) As Boolean
+        If e.KeyData = Keys.Enter AndAlso IsCurrentCellInEditMode Then
+            Dim cell As DataGridViewCell = CurrentCell
+            EndEdit()
+            If CurrentCell IsNot cell Then Return True
+        End If
+        Return MyBase.ProcessDataGridViewKey(e)
+    End Function
+
+    ' With AutoSizeRowsMode AllCells, .NET keeps a row as high as its cells' lines of text. Mono
+    ' fits the rows only when the mode is set, and leaves out the room that its drawing needs, so
+    ' that the text of a larger font, or a second line, is not drawn at all.
+    Protected Overrides Sub OnRowsAdded(ByVal e As DataGridViewRowsAddedEventArgs)
+        MyBase.OnRowsAdded(e)
+        For i As Integer = e.RowIndex To e.RowIndex + e.RowCount - 1
+            Fit(Rows(i))
+        Next
+    End Sub
+
+    Private Sub Fit(ByVal row As DataGridViewRow)
+        If AutoSizeRowsMode <> DataGridViewAutoSizeRowsMode.AllCells Then Exit Sub
+        Dim height As Integer = row.GetPreferredHeight(row.Index, DataGridViewAutoSizeRowMode.AllCells, True)
+        For Each cell As DataGridViewTextBoxCell In row.Cells.OfType(Of DataGridViewTextBoxCell)()
+            Dim font As Font = cell.InheritedStyle.Font
+            Dim lines As Integer = CInt(TextRenderer.MeasureText(CStr(cell.FormattedValue), font, New Size(cell.Size.Width, 0), TextFormatFlags.WordBreak).Height / TextRenderer.MeasureText("X", font).Height)
+            height = Math.Max(height, lines * font.Height + 3)
+        Next
+        row.Height = height
     End Sub
 
     Private Class Filled_rows
@@ -46,6 +92,9 @@ Public Class DataGridView
         End Sub
 
         Public Overrides Function Add(ParamArray values() As Object) As Integer
+            For i As Integer = 0 To UBound(values)
+                If TypeOf DataGridView.Columns(i) Is DataGridViewCheckBoxColumn AndAlso TypeOf values(i) Is Integer Then values(i) = CBool(values(i))
+            Next
             Dim row As DataGridViewRow = CType(DataGridView.RowTemplate.Clone(), DataGridViewRow)
             row.CreateCells(DataGridView, values)
             Return Add(row)
