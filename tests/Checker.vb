@@ -92,6 +92,15 @@ Public Module Checker
         Return Diagnostics.Process.Start("xdotool", String.Format("sleep 0.5 mousemove {0} {1} sleep 0.2 mousedown 1 sleep 0.2 mousemove {2} {1} sleep 0.2 mousemove {3} {4} sleep 0.3 mouseup 1", from_point.X, from_point.Y, from_point.X + 8, to_point.X, to_point.Y))
     End Function
 
+    ''' <summary>
+    ''' Clicks a cell of the grid with the mouse and then presses the keys, as a user does, through
+    ''' xdotool; the program sees them once the step that called this ends.
+    ''' </summary>
+    Public Function Click_cell(ByVal column As Integer, ByVal row As Integer, ParamArray keys() As String) As Diagnostics.Process
+        Dim point As Point = On_screen(column, row)
+        Return Diagnostics.Process.Start("xdotool", String.Format("sleep 0.3 mousemove {0} {1} mousedown 1 sleep 0.15 mouseup 1 sleep 0.5{2}", point.X, point.Y, String.Concat(keys.Select(Function(k) " key " & k & " sleep 0.3"))))
+    End Function
+
     ''' <summary>The middle of a tree node on the screen.</summary>
     Public Function On_screen(ByVal n As TreeNode) As Point
         Return n.TreeView.PointToScreen(New Point(n.Bounds.X + n.Bounds.Width \ 2, n.Bounds.Y + n.Bounds.Height \ 2))

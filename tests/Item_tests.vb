@@ -55,6 +55,59 @@ Public Class Item_tests
     End Sub
 
     <Test>
+    Public Sub Clicks_and_keys_on_the_grid_act_on_the_cell_under_the_mouse()
+        Program_run.In_folder(AddressOf Mouse_and_keys)
+    End Sub
+
+    Private Shared Sub Mouse_and_keys()
+        Dim user As Diagnostics.Process = Nothing
+        Program_run.Answer("No")
+        Program_run.Step(Sub()
+                             Click(Main.Tb_todo)
+                             Click_node(Node(MSG.MSG47))
+                             For Each name As String In {"One", "Two", "Three", "Four"}
+                                 Click(Main.l_add)
+                                 Type_into_cell(name)
+                             Next
+                             user = Click_cell(0, 0)
+                         End Sub)
+        ' (The splash form stays over the middle of the grid where no window manager hides it.)
+        Program_run.Step_when(Function() user.HasExited AndAlso Main.DataGridView1.CurrentCell.RowIndex = 0, Sub() user = Click_cell(0, 2))
+        ' The click on row 3 of 4 leaves that cell alone selected, so that up and down are offered.
+        Program_run.Step_when(Function() user.HasExited AndAlso Main.DataGridView1.CurrentCell.RowIndex = 2,
+                              Sub()
+                                  Assert.That(Main.DataGridView1.SelectedCells.Cast(Of DataGridViewCell)().Select(Function(c) c.RowIndex), [Is].EqualTo({2}))
+                                  Assert.That(Main.l_up.Enabled And Main.l_down.Enabled)
+                                  ' An empty name entered with Return is refused and the list comes back.
+                                  Program_run.Answer("OK")
+                                  user = Click_cell(4, 1, "F2", "End", "shift+Home", "BackSpace", "Return")
+                              End Sub)
+        Program_run.Step_when(Function() user.HasExited AndAlso Program_run.Messages.Count = 2,
+                              Sub()
+                                  Assert.That(Items_in_file(), [Is].EqualTo({"One", "Two", "Three", "Four"}))
+                                  ' A done item shows a ticked box, and one click opens it again.
+                                  Check_row(1)
+                                  Click(Main.Tl_cflg)
+                                  Assert.That(Main.DataGridView1(1, 1).FormattedValue, [Is].EqualTo(True))
+                                  user = Click_cell(1, 1)
+                              End Sub)
+        Program_run.Step_when(Function() user.HasExited,
+                              Sub()
+                                  Assert.That(Program_run.Rows("TODO.omi", "select close_flg from todo_record where item_nam='Two'").Single()(0), [Is].EqualTo(False))
+                                  ' In a 14 point font the rows grow to show the names.
+                                  Program_run.Answer(Sub(f As kanri)
+                                                         f.NumericUpDown1.Value = 14
+                                                         f.Button3.PerformClick()
+                                                     End Sub)
+                                  Program_run.Answer("OK")
+                                  Click(Main.edit)
+                                  Assert.That(Main.DataGridView1.Rows(0).Height, [Is].GreaterThan(Main.DataGridView1.Columns(4).DefaultCellStyle.Font.Height + 1))
+                              End Sub)
+        Start()
+        Assert.That(Program_run.Messages, [Is].EqualTo({MSG.MSG73, MSG.MSG13, MSG.KMSG1}))
+    End Sub
+
+    <Test>
     Public Sub A_due_date_is_set_by_dropping_the_items_date_cell_on_the_calendar()
         Program_run.In_folder(AddressOf Drop_on_the_calendar)
     End Sub
