@@ -151,24 +151,30 @@ Public Module Checker
         Raise(Main.DataGridView1, "OnCellContentClick", New DataGridViewCellEventArgs(1, row))
     End Sub
 
-    ''' <summary>
-    ''' Opens the settings (edit), sets the mail tab to the mail server stand-in whose port is the
-    ''' test's data, with the mail of overdue items at start and the reminder mail on or off, and
-    ''' saves (Button3, OK).
-    ''' </summary>
-    Public Sub Set_mail(ByVal overdue_mail As Boolean, Optional ByVal reminder_mail As Boolean = False)
+    ''' <summary>Opens the settings (edit), lets the action fill them in, and saves (Button3, OK).</summary>
+    Public Sub Change_settings(ByVal change As Action(Of kanri))
         Program_run.Answer(Sub(settings As kanri)
-                               settings.TextBox9.Text = "me@example.com"
-                               settings.TextBox10.Text = "127.0.0.1"
-                               settings.TextBox5.Text = Program_run.Data
-                               settings.TextBox6.Text = "me"
-                               settings.TextBox7.Text = "secret"
-                               settings.CheckBox13.Checked = overdue_mail
-                               settings.CheckBox12.Checked = reminder_mail
+                               change(settings)
                                settings.Button3.PerformClick()
                            End Sub)
         Program_run.Answer("OK")
         Click(Main.edit)
+    End Sub
+
+    ''' <summary>
+    ''' Sets the mail tab to the mail server stand-in whose port is the test's data, with the mail
+    ''' of overdue items at start and the reminder mail on or off, and saves the settings.
+    ''' </summary>
+    Public Sub Set_mail(ByVal overdue_mail As Boolean, Optional ByVal reminder_mail As Boolean = False)
+        Change_settings(Sub(settings As kanri)
+                            settings.TextBox9.Text = "me@example.com"
+                            settings.TextBox10.Text = "127.0.0.1"
+                            settings.TextBox5.Text = Program_run.Data
+                            settings.TextBox6.Text = "me"
+                            settings.TextBox7.Text = "secret"
+                            settings.CheckBox13.Checked = overdue_mail
+                            settings.CheckBox12.Checked = reminder_mail
+                        End Sub)
     End Sub
 
     ''' <summary>The next file dialog (Mono's own form) takes this path and its Save or Open button.</summary>

@@ -16,12 +16,7 @@ Public Class Colour_tests
                                  Assert.That(c.BackColor.GetBrightness(), [Is].GreaterThan(0.8))
                                  Assert.That(c.ForeColor.GetBrightness(), [Is].LessThan(0.2))
                              Next
-                             Program_run.Answer(Sub(f As kanri)
-                                                    f.ComboBox1.SelectedIndex = 1
-                                                    f.Button3.PerformClick()
-                                                End Sub)
-                             Program_run.Answer("OK")
-                             Click(Main.edit)
+                             Change_settings(Sub(f As kanri) f.ComboBox1.SelectedIndex = 1)
                              Assert.That(Main.TreeView1.BackColor.ToArgb(), [Is].EqualTo(Color.LightGoldenrodYellow.ToArgb()))
                          End Sub)
         Start()

@@ -95,12 +95,7 @@ Public Class Item_tests
                               Sub()
                                   Assert.That(Program_run.Rows("TODO.omi", "select close_flg from todo_record where item_nam='Two'").Single()(0), [Is].EqualTo(False))
                                   ' In a 14 point font the rows grow to show the names.
-                                  Program_run.Answer(Sub(f As kanri)
-                                                         f.NumericUpDown1.Value = 14
-                                                         f.Button3.PerformClick()
-                                                     End Sub)
-                                  Program_run.Answer("OK")
-                                  Click(Main.edit)
+                                  Change_settings(Sub(f As kanri) f.NumericUpDown1.Value = 14)
                                   Assert.That(Main.DataGridView1.Rows(0).Height, [Is].GreaterThan(Main.DataGridView1.Columns(4).DefaultCellStyle.Font.Height + 1))
                               End Sub)
         Start()

@@ -12,15 +12,12 @@ Public Class Settings_tests
     Private Shared Sub Save_settings()
         Program_run.Answer("No")
         Program_run.Step(Sub()
-                             Program_run.Answer(Sub(f As kanri)
-                                                    f.CheckBox2.Checked = True
-                                                    f.CheckBox20.Checked = True
-                                                    f.CheckBox15.Checked = False
-                                                    f.NumericUpDown1.Value = 14
-                                                    f.Button3.PerformClick()
-                                                End Sub)
-                             Program_run.Answer("OK")
-                             Click(Main.edit)
+                             Change_settings(Sub(f As kanri)
+                                                 f.CheckBox2.Checked = True
+                                                 f.CheckBox20.Checked = True
+                                                 f.CheckBox15.Checked = False
+                                                 f.NumericUpDown1.Value = 14
+                                             End Sub)
                              Assert.That(define.Baloon2_flg And define.Finish_mflg And Not define.Fusen_flg)
                              Program_run.Answer("OK")
                          End Sub)
