@@ -4,8 +4,8 @@
 ''' grid, so that no CellValueChanged is raised, and a number in a check box column reads as a
 ''' Boolean (-1 checked); a click on a check box raises CurrentCellDirtyStateChanged; a row removed
 ''' while its cell's new value is being handled does not commit that value again; a cell whose
-''' Selected is set is the only one selected; Return commits the edit before it moves on; and a new
-''' row fits its cells when AutoSizeRowsMode is AllCells.
+''' Selected is set is the only one selected; Return commits the edit before it moves on; and a row
+''' fits its lines of text, as it is added and as a value changes, when AutoSizeRowsMode is AllCells.
 ''' </summary>
 Public Class DataGridView
     Inherits System.Windows.Forms.DataGridView
