@@ -101,6 +101,14 @@ Public Module Checker
         Return Diagnostics.Process.Start("xdotool", String.Format("sleep 0.3 mousemove {0} {1} mousedown 1 sleep 0.15 mouseup 1 sleep 0.5{2}", point.X, point.Y, String.Concat(keys.Select(Function(k) " key " & k & " sleep 0.3"))))
     End Function
 
+    ''' <summary>
+    ''' Presses the keys, as a user does, through xdotool; the program sees them once the step that
+    ''' called this ends.
+    ''' </summary>
+    Public Function Press(ParamArray keys() As String) As Diagnostics.Process
+        Return Diagnostics.Process.Start("xdotool", "sleep 0.3" & String.Concat(keys.Select(Function(k) " key " & k & " sleep 0.1")))
+    End Function
+
     ''' <summary>The middle of a tree node on the screen.</summary>
     Public Function On_screen(ByVal n As TreeNode) As Point
         Return n.TreeView.PointToScreen(New Point(n.Bounds.X + n.Bounds.Width \ 2, n.Bounds.Y + n.Bounds.Height \ 2))

@@ -94,6 +94,24 @@ Public Class Item_tests
         Program_run.Step_when(Function() user.HasExited,
                               Sub()
                                   Assert.That(Program_run.Rows("TODO.omi", "select close_flg from todo_record where item_nam='Two'").Single()(0), [Is].EqualTo(False))
+                                  user = Click_cell(4, 1, "F2")
+                              End Sub)
+        ' Up under an edit box with nothing typed in it, and a click elsewhere, rename nothing.
+        Program_run.Step_when(Function() user.HasExited AndAlso Main.DataGridView1.IsCurrentCellInEditMode,
+                              Sub()
+                                  Click(Main.l_up)
+                                  user = Click_cell(0, 1)
+                              End Sub)
+        ' A name typed after Add goes to the new item.
+        Program_run.Step_when(Function() user.HasExited,
+                              Sub()
+                                  Assert.That(Items_in_file(), [Is].EqualTo({"Two", "One", "Three", "Four"}))
+                                  Click(Main.l_add)
+                                  user = Press("shift+f", "i", "v", "e", "Return")
+                              End Sub)
+        Program_run.Step_when(Function() user.HasExited,
+                              Sub()
+                                  Assert.That(Items_in_file(), [Is].EqualTo({"Two", "One", "Three", "Four", "Five"}))
                                   ' In a 14 point font the rows grow to show the names.
                                   Change_settings(Sub(f As kanri) f.NumericUpDown1.Value = 14)
                                   Assert.That(Main.DataGridView1.Rows(0).Height, [Is].GreaterThan(Main.DataGridView1.Columns(4).DefaultCellStyle.Font.Height + 1))

@@ -4,8 +4,9 @@
 ''' grid, so that no CellValueChanged is raised, and a number in a check box column reads as a
 ''' Boolean (-1 checked); a click on a check box raises CurrentCellDirtyStateChanged; a row removed
 ''' while its cell's new value is being handled does not commit that value again; a cell whose
-''' Selected is set is the only one selected; Return commits the edit before it moves on; and a row
-''' fits its lines of text, as it is added and as a value changes, when AutoSizeRowsMode is AllCells.
+''' Selected is set becomes the current cell and the only one selected; Return commits the edit
+''' before it moves on; and a row fits its lines of text, as it is added and as a value changes,
+''' when AutoSizeRowsMode is AllCells.
 ''' </summary>
 Public Class DataGridView
     Inherits System.Windows.Forms.DataGridView
@@ -41,13 +42,15 @@ Public Class DataGridView
         End Try
     End Sub
 
-    ' With MultiSelect off, .NET leaves only the cell whose Selected is set selected; Mono keeps
-    ' the cells selected before it as well.
+    ' With MultiSelect off, .NET makes the cell whose Selected is set the current cell, which ends
+    ' an edit open on another, and leaves it the only one selected; Mono moves only the selection,
+    ' and keeps the cells selected before it as well.
     Protected Overrides Sub OnCellStateChanged(ByVal e As DataGridViewCellStateChangedEventArgs)
         If Not MultiSelect AndAlso e.Cell.Selected Then
             For Each cell As DataGridViewCell In SelectedCells
                 If cell IsNot e.Cell Then cell.Selected = False
             Next
+            If CurrentCell IsNot e.Cell Then CurrentCell = e.Cell
         End If
         MyBase.OnCellStateChanged(e)
     End Sub
