@@ -112,6 +112,17 @@ Public Class Item_tests
         Program_run.Step_when(Function() user.HasExited,
                               Sub()
                                   Assert.That(Items_in_file(), [Is].EqualTo({"Two", "One", "Three", "Four", "Five"}))
+                                  user = Click_cell(4, 3, "F2", "Return")
+                              End Sub)
+        ' The toolbar follows the cell that Return and the arrow keys move to.
+        Program_run.Step_when(Function() user.HasExited,
+                              Sub()
+                                  Assert.That(Main.l_up.Enabled And Not Main.l_down.Enabled)
+                                  user = Press("Up", "Up", "Up", "Up", "Left")
+                              End Sub)
+        Program_run.Step_when(Function() user.HasExited,
+                              Sub()
+                                  Assert.That(Not Main.l_up.Enabled And Main.l_down.Enabled And Main.l_clear.Enabled)
                                   ' In a 14 point font the rows grow to show the names.
                                   Change_settings(Sub(f As kanri) f.NumericUpDown1.Value = 14)
                                   Assert.That(Main.DataGridView1.Rows(0).Height, [Is].GreaterThan(Main.DataGridView1.Columns(4).DefaultCellStyle.Font.Height + 1))

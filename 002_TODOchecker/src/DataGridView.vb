@@ -4,7 +4,8 @@
 ''' grid, so that no CellValueChanged is raised, and a number in a check box column reads as a
 ''' Boolean (-1 checked); a click on a check box raises CurrentCellDirtyStateChanged; a row removed
 ''' while its cell's new value is being handled does not commit that value again; a cell whose
-''' Selected is set becomes the current cell and the only one selected; Return commits the edit
+''' Selected is set becomes the current cell and the only one selected, and the current cell is
+''' selected before CurrentCellChanged is raised; Return commits the edit
 ''' before it moves on; and a row fits its lines of text, as it is added and as a value changes,
 ''' when AutoSizeRowsMode is AllCells.
 ''' </summary>
@@ -53,6 +54,13 @@ Public Class DataGridView
             If CurrentCell IsNot e.Cell Then CurrentCell = e.Cell
         End If
         MyBase.OnCellStateChanged(e)
+    End Sub
+
+    ' .NET selects the new current cell before it raises CurrentCellChanged, whose handler reads
+    ' SelectedCells; Mono raises it while the cell left is still the selected one.
+    Protected Overrides Sub OnCurrentCellChanged(ByVal e As EventArgs)
+        If Not MultiSelect AndAlso CurrentCell IsNot Nothing Then CurrentCell.Selected = True
+        MyBase.OnCurrentCellChanged(e)
     End Sub
 
     ' .NET commits the edit before Return moves to the next row, and does not move when the commit
