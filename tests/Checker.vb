@@ -97,8 +97,12 @@ Public Module Checker
     ''' xdotool; the program sees them once the step that called this ends.
     ''' </summary>
     Public Function Click_cell(ByVal column As Integer, ByVal row As Integer, ParamArray keys() As String) As Diagnostics.Process
-        Dim point As Point = On_screen(column, row)
-        Return Diagnostics.Process.Start("xdotool", String.Format("sleep 0.3 mousemove {0} {1} mousedown 1 sleep 0.15 mouseup 1 sleep 0.5{2}", point.X, point.Y, String.Concat(keys.Select(Function(k) " key " & k & " sleep 0.3"))))
+        Return Click_at(On_screen(column, row), 1, keys)
+    End Function
+
+    ''' <summary>Clicks a point of the screen with a mouse button and then presses the keys, as Click_cell.</summary>
+    Public Function Click_at(ByVal point As Point, ByVal button As Integer, ParamArray keys() As String) As Diagnostics.Process
+        Return Diagnostics.Process.Start("xdotool", String.Format("sleep 0.3 mousemove {0} {1} mousedown {3} sleep 0.15 mouseup {3} sleep 0.5{2}", point.X, point.Y, String.Concat(keys.Select(Function(k) " key " & k & " sleep 0.3")), button))
     End Function
 
     ''' <summary>

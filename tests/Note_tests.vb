@@ -46,6 +46,46 @@ Public Class Note_tests
     End Sub
 
     <Test>
+    Public Sub Keys_typed_on_a_note_go_only_into_the_box_shown()
+        ' A window manager (Debian's openbox) activates and deactivates the windows, as on a desktop.
+        Dim manager As Diagnostics.Process = Diagnostics.Process.Start("openbox")
+        Try
+            Program_run.In_folder(AddressOf Typing_on_a_note)
+        Finally
+            manager.Kill()
+        End Try
+    End Sub
+
+    Private Shared Sub Typing_on_a_note()
+        Dim user As Diagnostics.Process = Nothing
+        Dim away As Point = Main.DataGridView1.PointToScreen(New Point(200, 200))
+        Program_run.Answer("No")
+        ' A new note is named by typing at once, and a click on the main window saves the name.
+        Program_run.Step(Sub()
+                             Click(Tray.Cfu_todo)
+                             user = Press("b", "i", "l", "l", "s")
+                         End Sub)
+        Program_run.Step_when(Function() user.HasExited, Sub() user = Click_at(away, 1))
+        ' Keys typed after Edit record from the note's menu, before a click into the box, go nowhere.
+        Program_run.Step_when(Function() user.HasExited, Sub() user = Click_at(Notes().Single().Label2.PointToScreen(New Point(20, 5)), 3))
+        Program_run.Step_when(Function() user.HasExited AndAlso Notes().Single().ContextMenuStrip1.Visible,
+                              Sub()
+                                  Dim item As ToolStripItem = Notes().Single().Cfu_kiroku
+                                  user = Click_at(item.Owner.PointToScreen(New Point(item.Bounds.X + 20, item.Bounds.Y + 5)), 1, "c", "a", "l", "l")
+                              End Sub)
+        Program_run.Step_when(Function() user.HasExited, Sub() user = Click_at(away, 1))
+        Program_run.Step_when(Function() user.HasExited,
+                              Sub()
+                                  Click(Notes().Single().Cfu_kiroku)
+                                  user = Click_at(Notes().Single().TextBox2.PointToScreen(New Point(20, 5)), 1, "p", "a", "y")
+                              End Sub)
+        Program_run.Step_when(Function() user.HasExited, Sub() user = Click_at(away, 1))
+        Program_run.Step_when(Function() user.HasExited,
+                              Sub() Assert.That(Program_run.Rows("TODO.omi", "select item_nam,hy_nam from todo_record where rec_day=2222").Single(), [Is].EqualTo({"bills", "pay"})))
+        Start()
+    End Sub
+
+    <Test>
     Public Sub A_notes_record_buttons_size_wheel_and_move()
         Program_run.In_folder(AddressOf Note_details)
     End Sub
