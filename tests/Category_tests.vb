@@ -66,4 +66,43 @@ Public Class Category_tests
         Start()
     End Sub
 
+    <Test>
+    Public Sub An_item_dropped_on_a_folder_moves_into_it_and_its_record_names_the_folder()
+        Program_run.In_folder(AddressOf Drop_item)
+    End Sub
+
+    Private Shared Sub Drop_item()
+        Dim mouse As Diagnostics.Process = Nothing
+        Dim folder As TreeNode = Nothing
+        Program_run.Answer("No")
+        Program_run.Step(Sub()
+                             Click(Main.Tb_todo)
+                             Click_node(Node(MSG.MSG47))
+                             Click(Main.t_add)
+                             folder = Main.TreeView1.SelectedNode
+                             Main.TreeView1.Controls.OfType(Of TextBox)().Single().Text = "Home & Garden's"
+                             folder.EndEdit(False)
+                             Click_node(Node(MSG.MSG47))
+                             Click(Main.l_add)
+                             mouse = Press("shift+c", "a", "l", "l", "Return", "Left")
+                         End Sub)
+        Program_run.Step_when(Function() mouse.HasExited, Sub() mouse = Drag(On_screen(4, 0), On_screen(folder)))
+        Program_run.Step_when(Function()
+                                  If Not mouse.HasExited Then Return False
+                                  If Program_run.Rows("TODO.omi", "select tree_key from todo_item where item_nam='Call'").Single()(0) = folder.Name Then Return True
+                                  ' Mono now and then misses the start of a drag, and the press on the current cell opens its edit box.
+                                  Main.DataGridView1.EndEdit()
+                                  Select_cell(3, 0)
+                                  mouse = Drag(On_screen(4, 0), On_screen(folder))
+                                  Return False
+                              End Function,
+                              Sub()
+                                  ' The item's first record, typed in the folder, is stored under the folder's name.
+                                  Type_into_cell("Before noon", 5)
+                                  Assert.That(Program_run.Rows("TODO.omi", "select tree_nam from todo_record where item_nam='Call'").Single()(0), [Is].EqualTo("Home & Garden's"))
+                                  Assert.That(folder.Text, [Is].EqualTo("Home & Garden's"))
+                              End Sub)
+        Start()
+    End Sub
+
 End Class

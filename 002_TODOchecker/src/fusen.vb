@@ -530,7 +530,7 @@ Public Class fusen
 
             ' A check with no record inserts one with close_flg True and empty notes.
             sql2 = "insert into todo_record values(" & CountN(3) & "," & Sday & "," & Cheng(rs(2)) & "," & Cheng(Savetree) & "," _
-            & rs(0) & "," & Cheng(TextBox1.Text) & "," & True & "," & "''," & Cheng(TodayDay) & ",null)"
+            & rs(0) & "," & Cheng((TextBox1.Text)) & "," & True & "," & "''," & Cheng(TodayDay) & ",null)"
             cm2.CommandText = sql2
             cm2.ExecuteNonQuery()
         ElseIf F_Count = 1 Then

@@ -302,7 +302,7 @@ Partial Public Class todomain
                         & " where item_code=" & DataGridView1.Rows(ii).Tag & " and tree_key=" & Cheng(draggedNode.Name)
             define.cm.CommandText = define.sql
             define.cm.ExecuteNonQuery()
-            define.sql = "update todo_record set tree_key=" & Cheng(targetNode.Name) & ",tree_nam=" & Cheng(targetNode.Text) _
+            define.sql = "update todo_record set tree_key=" & Cheng(targetNode.Name) & ",tree_nam=" & Cheng((targetNode.Text)) _
                         & " where item_code=" & DataGridView1.Rows(ii).Tag & " and tree_key=" & Cheng(draggedNode.Name)
             define.cm.CommandText = define.sql
             define.cm.ExecuteNonQuery()

@@ -283,7 +283,7 @@ Partial Public Class todomain
         If erflg3 = True Then Exit Sub
         ' The delete matches on etc alone. Every row with that path goes, whatever its status_id,
         ' including the 200 row.
-        Nsql = "delete from all_todo_status where etc=" & Cheng(e.ClickedItem.Text)
+        Nsql = "delete from all_todo_status where etc=" & Cheng((e.ClickedItem.Text))
         Ncm.CommandText = Nsql
         Ncm.ExecuteNonQuery()
         Nsql = "select etc from all_todo_status where status_id=100 and status_subid=1"

@@ -126,10 +126,10 @@ Partial Public Class todomain
 
                 ' Both updates target the receiving user; the second also stores the sender's name
                 ' in etc. They share the class-level command cm.
-                sql = "update todo_status set status_value=1 where status_id=20 and status_subid=0 and user_nam=" & Cheng(ListView1.SelectedItems(i).Text)
+                sql = "update todo_status set status_value=1 where status_id=20 and status_subid=0 and user_nam=" & Cheng((ListView1.SelectedItems(i).Text))
                 cm.CommandText = sql
                 cm.ExecuteNonQuery()
-                sql = "update todo_status set status_value=1,etc=" & Cheng(User_N) & " where status_id=20 and status_subid=1 and user_nam=" & Cheng(ListView1.SelectedItems(i).Text)
+                sql = "update todo_status set status_value=1,etc=" & Cheng(User_N) & " where status_id=20 and status_subid=1 and user_nam=" & Cheng((ListView1.SelectedItems(i).Text))
                 cm.CommandText = sql
                 cm.ExecuteNonQuery()
             End If

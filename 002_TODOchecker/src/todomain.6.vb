@@ -76,7 +76,7 @@ Partial Public Class todomain
                         If rs.Item(0) = 0 Then
                             TempS = DataGridView1.Item(4, row_index).Value
                             ChengS = DataGridView1.Item(5, row_index).Value
-                            sql2 = "insert into todo_record values(" & CountN(3) & "," & TempS2 & "," & Cheng(TreeView1.SelectedNode.Name) & "," & Cheng(TreeView1.SelectedNode.Text) & "," & DataGridView1.Rows(row_index).Tag & "," & Cheng(TempS) & "," & DataGridView1.Item(1, row_index).Value & "," & Cheng(ChengS) & "," & Cheng(TodayDay) & ",null)"
+                            sql2 = "insert into todo_record values(" & CountN(3) & "," & TempS2 & "," & Cheng(TreeView1.SelectedNode.Name) & "," & Cheng((TreeView1.SelectedNode.Text)) & "," & DataGridView1.Rows(row_index).Tag & "," & Cheng(TempS) & "," & DataGridView1.Item(1, row_index).Value & "," & Cheng(ChengS) & "," & Cheng(TodayDay) & ",null)"
                             cm2.CommandText = sql2
                             cm2.ExecuteNonQuery()
                         ElseIf rs.Item(0) = 1 Then
