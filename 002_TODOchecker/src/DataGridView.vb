@@ -5,9 +5,9 @@
 ''' Boolean (-1 checked); a click on a check box raises CurrentCellDirtyStateChanged; a row removed
 ''' while its cell's new value is being handled does not commit that value again; a cell whose
 ''' Selected is set becomes the current cell and the only one selected, and the current cell is
-''' selected before CurrentCellChanged is raised; Return commits the edit
-''' before it moves on; and a row fits its lines of text, as it is added and as a value changes,
-''' when AutoSizeRowsMode is AllCells.
+''' selected before CurrentCellChanged is raised; Return commits the edit before it moves on; and a
+''' row fits its lines of text, as it is added and as a value changes, when AutoSizeRowsMode is
+''' AllCells.
 ''' </summary>
 Public Class DataGridView
     Inherits System.Windows.Forms.DataGridView
