@@ -84,16 +84,21 @@ Public Class Category_tests
                              folder.EndEdit(False)
                              Click_node(Node(MSG.MSG47))
                              Click(Main.l_add)
+                             Type_into_cell("Pay")
+                             Click(Main.l_add)
                              mouse = Press("shift+c", "a", "l", "l", "Return", "Left")
                          End Sub)
-        Program_run.Step_when(Function() mouse.HasExited, Sub() mouse = Drag(On_screen(4, 0), On_screen(folder)))
+        ' The second item is dragged by the name just clicked, as a user who picks it first does, into
+        ' a folder that then lists fewer rows.
+        Program_run.Step_when(Function() mouse.HasExited, Sub() mouse = Click_cell(4, 1))
+        Program_run.Step_when(Function() mouse.HasExited, Sub() mouse = Drag(On_screen(4, 1), On_screen(folder)))
         Program_run.Step_when(Function()
                                   If Not mouse.HasExited Then Return False
                                   If Program_run.Rows("TODO.omi", "select tree_key from todo_item where item_nam='Call'").Single()(0) = folder.Name Then Return True
-                                  ' Mono now and then misses the start of a drag, and the press on the current cell opens its edit box.
-                                  Main.DataGridView1.EndEdit()
-                                  Select_cell(3, 0)
-                                  mouse = Drag(On_screen(4, 0), On_screen(folder))
+                                  ' Mono now and then misses the start of a drag, or its drop, which leaves the folder
+                                  ' selected; the user then picks the list again and drags the item again.
+                                  Click_node(Node(MSG.MSG47))
+                                  mouse = Drag(On_screen(4, Array.IndexOf(Item_names(), "Call")), On_screen(folder))
                                   Return False
                               End Function,
                               Sub()

@@ -109,6 +109,7 @@ Public Class Program_run
         timer.Start()
         main()
         timer.Stop()
+        If Failure Is Nothing AndAlso Steps.Count > 0 Then Failure = New Exception("The program ended before its steps were done.")
         If Failure IsNot Nothing Then Throw New Exception("A step failed: " & Failure.ToString())
     End Sub
 

@@ -5,9 +5,10 @@
 ''' Boolean (-1 checked); a click on a check box raises CurrentCellDirtyStateChanged; a row removed
 ''' while its cell's new value is being handled does not commit that value again; a cell whose
 ''' Selected is set becomes the current cell and the only one selected, and the current cell is
-''' selected before CurrentCellChanged is raised; Return commits the edit before it moves on; and a
-''' row fits its lines of text, as it is added and as a value changes, when AutoSizeRowsMode is
-''' AllCells.
+''' selected before CurrentCellChanged is raised; a press on the current text cell opens no editor,
+''' and a click on it opens one; no CellClick follows a drag that a press starts; Return commits the
+''' edit before it moves on; and a row fits its lines of text, as it is added and as a value
+''' changes, when AutoSizeRowsMode is AllCells.
 ''' </summary>
 Public Class DataGridView
     Inherits System.Windows.Forms.DataGridView
@@ -61,6 +62,46 @@ Public Class DataGridView
     Protected Overrides Sub OnCurrentCellChanged(ByVal e As EventArgs)
         If Not MultiSelect AndAlso CurrentCell IsNot Nothing Then CurrentCell.Selected = True
         MyBase.OnCurrentCellChanged(e)
+    End Sub
+
+    Private Pressed As DataGridViewCell
+
+    ' .NET opens the editor of a text cell that was already the current one when it is clicked,
+    ' on the release, so that no editor is open when CellMouseDown starts a drag from it; Mono
+    ' opens it on the press, before CellMouseDown is raised.
+    Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
+        Pressed = Nothing
+        If throughMouseClick AndAlso TypeOf CurrentCell Is DataGridViewTextBoxCell AndAlso CurrentCellAddress = New Point(columnIndex, rowIndex) Then
+            Pressed = CurrentCell
+            throughMouseClick = False
+        End If
+        Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+    End Function
+
+    Private Taken As Boolean
+
+    ' The drag that CellMouseDown starts takes the release, and on .NET no CellClick follows it;
+    ' Mono raises CellClick after CellMouseDown, for a row that the drop may have taken away.
+    ' Released on the cell it was pressed on, the press was a click.
+    Protected Overrides Sub OnCellMouseDown(ByVal e As DataGridViewCellMouseEventArgs)
+        MyBase.OnCellMouseDown(e)
+        Taken = Control.MouseButtons = MouseButtons.None
+        If Taken Then Click_edit(e.Button, PointToClient(MousePosition))
+    End Sub
+
+    Protected Overrides Sub OnCellClick(ByVal e As DataGridViewCellEventArgs)
+        If Not Taken Then MyBase.OnCellClick(e)
+        Taken = False
+    End Sub
+
+    Protected Overrides Sub OnMouseClick(ByVal e As MouseEventArgs)
+        MyBase.OnMouseClick(e)
+        Click_edit(e.Button, e.Location)
+    End Sub
+
+    Private Sub Click_edit(ByVal button As MouseButtons, ByVal point As Point)
+        If button = MouseButtons.Left AndAlso Pressed IsNot Nothing AndAlso Pressed Is CurrentCell AndAlso Not IsCurrentCellInEditMode AndAlso GetCellDisplayRectangle(Pressed.ColumnIndex, Pressed.RowIndex, False).Contains(point) Then BeginEdit(True)
+        Pressed = Nothing
     End Sub
 
     ' .NET commits the edit before Return moves to the next row, and does not move when the commit
