@@ -52,13 +52,7 @@ Public Class Category_tests
                              Main.TreeView1.ExpandAll()
                              mouse = Drag(On_screen(Node("Home")), On_screen(Node("Work")))
                          End Sub)
-        ' Mono now and then misses the start of a drag; the user then drags again.
-        Program_run.Step_when(Function()
-                                  If Not mouse.HasExited Then Return False
-                                  If Node("Home").Parent.Text = "Work" Then Return True
-                                  mouse = Drag(On_screen(Node("Home")), On_screen(Node("Work")))
-                                  Return False
-                              End Function,
+        Program_run.Step_when(Function() mouse.HasExited,
                               Sub()
                                   Dim work_key As String = Node("Work").Name
                                   Assert.That(Program_run.Rows("TODO.omi", "select ptree_key from todo_tree where tree_nam='Home'").Single()(0), [Is].EqualTo(work_key))
@@ -92,16 +86,9 @@ Public Class Category_tests
         ' a folder that then lists fewer rows.
         Program_run.Step_when(Function() mouse.HasExited, Sub() mouse = Click_cell(4, 1))
         Program_run.Step_when(Function() mouse.HasExited, Sub() mouse = Drag(On_screen(4, 1), On_screen(folder)))
-        Program_run.Step_when(Function()
-                                  If Not mouse.HasExited Then Return False
-                                  If Program_run.Rows("TODO.omi", "select tree_key from todo_item where item_nam='Call'").Single()(0) = folder.Name Then Return True
-                                  ' Mono now and then misses the start of a drag, or its drop, which leaves the folder
-                                  ' selected; the user then picks the list again and drags the item again.
-                                  Click_node(Node(MSG.MSG47))
-                                  mouse = Drag(On_screen(4, Array.IndexOf(Item_names(), "Call")), On_screen(folder))
-                                  Return False
-                              End Function,
+        Program_run.Step_when(Function() mouse.HasExited,
                               Sub()
+                                  Assert.That(Program_run.Rows("TODO.omi", "select tree_key from todo_item where item_nam='Call'").Single()(0), [Is].EqualTo(folder.Name))
                                   ' The item's first record, typed in the folder, is stored under the folder's name.
                                   Type_into_cell("Before noon", 5)
                                   Assert.That(Program_run.Rows("TODO.omi", "select tree_nam from todo_record where item_nam='Call'").Single()(0), [Is].EqualTo("Home & Garden's"))

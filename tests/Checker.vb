@@ -87,9 +87,10 @@ Public Module Checker
     ''' <summary>
     ''' Drags with the mouse from one point of the screen to another, as a user does, through
     ''' xdotool on the X display; the program sees the events once the step that called this ends.
+    ''' It ends half a second after the release, so that a step that waits for it follows the drop.
     ''' </summary>
     Public Function Drag(ByVal from_point As Point, ByVal to_point As Point) As Diagnostics.Process
-        Return Diagnostics.Process.Start("xdotool", String.Format("sleep 0.5 mousemove {0} {1} sleep 0.2 mousedown 1 sleep 0.2 mousemove {2} {1} sleep 0.2 mousemove {5} {6} sleep 0.2 mousemove {3} {4} sleep 0.3 mouseup 1", from_point.X, from_point.Y, from_point.X + 8, to_point.X, to_point.Y, (from_point.X + to_point.X) \ 2, (from_point.Y + to_point.Y) \ 2))
+        Return Diagnostics.Process.Start("xdotool", String.Format("sleep 0.5 mousemove {0} {1} sleep 0.2 mousedown 1 sleep 0.2 mousemove {2} {1} sleep 0.2 mousemove {5} {6} sleep 0.2 mousemove {3} {4} sleep 0.3 mouseup 1 sleep 0.5", from_point.X, from_point.Y, from_point.X + 8, to_point.X, to_point.Y, (from_point.X + to_point.X) \ 2, (from_point.Y + to_point.Y) \ 2))
     End Function
 
     ''' <summary>

@@ -137,7 +137,10 @@ Public Class Item_tests
     End Sub
 
     Private Shared Sub Drop_on_the_calendar()
-        Dim due As Date = New Date(Today.Year, Today.Month, If(Today.Day = 20, 21, 20))
+        ' Four days of this month other than today, dropped on one after another, the first from a
+        ' cell that is not the current one and the others from the cell that the drag before made current.
+        Dim days As Date() = Enumerable.Range(20, 5).Where(Function(d) d <> Today.Day).Take(4).Select(Function(d) New Date(Today.Year, Today.Month, d)).ToArray()
+        Dim due As Date = days(3)
         Dim mouse As Diagnostics.Process = Nothing
         Program_run.Answer("No")
         Program_run.Step(Sub()
@@ -145,15 +148,17 @@ Public Class Item_tests
                              Click_node(Node(MSG.MSG47))
                              Click(Main.l_add)
                              Type_into_cell("Pay rent")
-                             mouse = Drag(On_screen(3, 0), On_screen(due))
+                             mouse = Drag(On_screen(3, 0), On_screen(days(0)))
                          End Sub)
-        ' Mono now and then misses the start of a drag from a grid cell; the user then drags again.
-        Program_run.Step_when(Function()
-                                  If Not mouse.HasExited Then Return False
-                                  If CInt(Program_run.Rows("TODO.omi", "select item_limit from todo_item where item_nam='Pay rent'").Single()(0)) <> 0 Then Return True
-                                  mouse = Drag(On_screen(3, 0), On_screen(due))
-                                  Return False
-                              End Function,
+        For i As Integer = 1 To 3
+            Dim dropped As Date = days(i - 1), day As Date = days(i)
+            Program_run.Step_when(Function() mouse.HasExited,
+                                  Sub()
+                                      Assert.That(Program_run.Rows("TODO.omi", "select item_limit from todo_item where item_nam='Pay rent'").Single()(0), [Is].EqualTo(CInt(dropped.ToString("yyyyMMdd"))))
+                                      mouse = Drag(On_screen(3, 0), On_screen(day))
+                                  End Sub)
+        Next
+        Program_run.Step_when(Function() mouse.HasExited,
                               Sub()
                                   Assert.That(Program_run.Rows("TODO.omi", "select item_limit from todo_item where item_nam='Pay rent'").Single()(0), [Is].EqualTo(CInt(due.ToString("yyyyMMdd"))))
                                   Click(Main.l_add)

@@ -6,9 +6,10 @@
 ''' while its cell's new value is being handled does not commit that value again; a cell whose
 ''' Selected is set becomes the current cell and the only one selected, and the current cell is
 ''' selected before CurrentCellChanged is raised; a press on the current text cell opens no editor,
-''' and a click on it opens one; no CellClick follows a drag that a press starts; Return commits the
-''' edit before it moves on; and a row fits its lines of text, as it is added and as a value
-''' changes, when AutoSizeRowsMode is AllCells.
+''' and a click on it opens one; no CellClick follows a drag that a press starts; the target
+''' handles a drop before DoDragDrop returns; Return commits the edit before it moves on; and a row
+''' fits its lines of text, as it is added and as a value changes, when AutoSizeRowsMode is
+''' AllCells.
 ''' </summary>
 Public Class DataGridView
     Inherits System.Windows.Forms.DataGridView
@@ -103,6 +104,18 @@ Public Class DataGridView
         If button = MouseButtons.Left AndAlso Pressed IsNot Nothing AndAlso Pressed Is CurrentCell AndAlso Not IsCurrentCellInEditMode AndAlso GetCellDisplayRectangle(Pressed.ColumnIndex, Pressed.RowIndex, False).Contains(point) Then BeginEdit(True)
         Pressed = Nothing
     End Sub
+
+    ' .NET raises the target's DragDrop before DoDragDrop returns. Mono sends the drop to the
+    ' target as an X message and returns once it has handled the messages that had come by then;
+    ' the answer to reading the pointer comes after that message, so the messages handled then
+    ' include the drop. A drag that no target took (None) sent no drop.
+    Public Shadows Function DoDragDrop(ByVal data As Object, ByVal allowedEffects As DragDropEffects) As DragDropEffects
+        DoDragDrop = MyBase.DoDragDrop(data, allowedEffects)
+        If DoDragDrop <> DragDropEffects.None Then
+            Dim pointer As Point = Cursor.Position
+            Application.DoEvents()
+        End If
+    End Function
 
     ' .NET commits the edit before Return moves to the next row, and does not move when the commit
     ' has rebuilt the rows; Mono moves first, to a row that the commit may have taken away.
