@@ -159,32 +159,32 @@ errGoTo:
             On Error GoTo finish
             '-<拡張子である.omiの設定>-
             '.omiという拡張子を作成する
-            My.Computer.Registry.ClassesRoot.CreateSubKey(".omi")
+            My.Computer.Registry.ClassesRoot.CreateSubKey(".omi").Close()
             '.omiの値に"omifile"を設定する
             My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\.omi", "", "omifile")
 
             ' The association keys are always written first, so the removal below never meets a
             ' missing key when the box is unchecked.
-            My.Computer.Registry.ClassesRoot.CreateSubKey("omifile")
+            My.Computer.Registry.ClassesRoot.CreateSubKey("omifile").Close()
 
             '-<拡張子のアイコン設定>-
-            My.Computer.Registry.ClassesRoot.CreateSubKey("omifile\" & "DefaultIcon")
+            My.Computer.Registry.ClassesRoot.CreateSubKey("omifile\" & "DefaultIcon").Close()
             'DefaultIconの値にアイコンのパスを設定する
             My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\omifile\DefaultIcon", "", icon_path)
 
             '-<拡張子が関連付けられているソフト>-
             'omifileの下に、新しく"Shell"というキーを作成する
-            My.Computer.Registry.ClassesRoot.CreateSubKey("omifile\Shell")
+            My.Computer.Registry.ClassesRoot.CreateSubKey("omifile\Shell").Close()
             'Shellの値を"Open"にする
             My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\omifile\Shell", "", "Open")
 
             'Shellの下に新しく"Open"というキーを作成する
-            My.Computer.Registry.ClassesRoot.CreateSubKey("omifile\Shell\Open")
+            My.Computer.Registry.ClassesRoot.CreateSubKey("omifile\Shell\Open").Close()
             'Openの値にメニューの表示名を設定する
             My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\omifile\Shell\Open", "", msga.MSG4)
 
             '右クリックメニューの起動設定を追加
-            My.Computer.Registry.ClassesRoot.CreateSubKey("omifile\Shell\Open\Command")
+            My.Computer.Registry.ClassesRoot.CreateSubKey("omifile\Shell\Open\Command").Close()
             My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\omifile\Shell\Open\Command", "", exe_path)
 
             '拡張子(.omi)と関連付けの設定を削除する
@@ -217,9 +217,11 @@ errGoTo:
                 If RadioButton3.Checked Then
 
                 Else
-                    ' The key must be opened writable for DeleteValue.
-                    My.Computer.Registry.CurrentUser.OpenSubKey(
-                        "Software\Microsoft\Windows\CurrentVersion\Run", True).DeleteValue("TODOchecker")
+                    ' The key must be opened writable for DeleteValue, and is closed after it.
+                    Dim run_key As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey(
+                        "Software\Microsoft\Windows\CurrentVersion\Run", True)
+                    run_key.DeleteValue("TODOchecker")
+                    run_key.Close()
                 End If
 
             End If
