@@ -132,6 +132,30 @@ Public Class Item_tests
     End Sub
 
     <Test>
+    Public Sub Ten_minutes_more_on_a_planned_time_carry_into_the_next_hour()
+        Program_run.In_folder(AddressOf Later_by_ten_minutes)
+    End Sub
+
+    Private Shared Sub Later_by_ten_minutes()
+        Program_run.Answer("No")
+        Program_run.Step(Sub()
+                             Click(Main.Tb_sch)
+                             Click_node(Node(MSG.MSG64))
+                             Click(Main.l_add)
+                             Type_into_cell("Meeting")
+                             Program_run.Rows("TODO.omi", "update todo_item set item_limit=1255 where item_nam='Meeting'")
+                             Click_node(Node(MSG.MSG64))
+                             Dim row As Integer = Array.IndexOf(Item_names(), "Meeting")
+                             Assert.That(Main.DataGridView1(3, row).Value, [Is].EqualTo("12:55"))
+                             Select_cell(3, row)
+                             Click(Main.l_nam)
+                             Assert.That(Main.DataGridView1(3, row).Value, [Is].EqualTo("13:05"))
+                             Assert.That(Program_run.Rows("TODO.omi", "select item_limit from todo_item where item_nam='Meeting'").Single()(0), [Is].EqualTo(1305))
+                         End Sub)
+        Start()
+    End Sub
+
+    <Test>
     Public Sub A_due_date_is_set_by_dropping_the_items_date_cell_on_the_calendar()
         Program_run.In_folder(AddressOf Drop_on_the_calendar)
     End Sub

@@ -100,8 +100,12 @@ Public Class Note_tests
         Record_openings()
         Program_run.Answer("No")
         Program_run.Step(Sub()
+                             ' A new note is kept where it is shown: half way down a work area in which half
+                             ' a pixel is left over.
+                             define.Yp = 1002
                              Click(Tray.Cfu_todo)
                              Dim note As fusen = Notes().Single()
+                             Assert.That(Note_row("window_top,window_left"), [Is].EqualTo({note.Top, note.Left}))
                              note.TextBox1.Text = "Read the news"
                              Raise(note, "OnDeactivate", EventArgs.Empty)
                              ' Its record: the back (B), written and saved by turning it over again (F).

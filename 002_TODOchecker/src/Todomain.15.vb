@@ -189,9 +189,9 @@ Partial Public Class todomain
         Dim Nam             As String
         FF = My.Computer.FileSystem.GetFileInfo(File_path).Name
         Nam = Temp_Directory_path & "\" & "backupfile"
-        ' Year, month, day, hour, minute and second are joined without padding, so month 1, day 2
-        ' at 03:04:05 gives the year followed by "12345", then the file name.
-        BF = Now.Year & Now.Month & Now.Day & Now.Hour & Now.Minute & Now.Second & FF
+        ' Year, month, day, hour, minute and second are joined, each padded, so month 1, day 2
+        ' at 03:04:05 gives the year followed by "0102030405", then the file name.
+        BF = Format(Now, "yyyyMMddHHmmss") & FF
         ' AP_close runs first so the day's status and daily-task record are in the file before it
         ' is copied.
         AP_close()

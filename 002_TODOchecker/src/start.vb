@@ -388,8 +388,8 @@ Case_Mtask:
                                 todomain.Fusen_Create(rs.Item(0), rs.Item(2), 4, rs.Item(1), False)
                             End If
                         End If
+                        rs2.Close()
                     End If
-                    rs2.Close()
                 End If
             End If
         Loop
@@ -1042,7 +1042,7 @@ E_rtn:
         NewFuid = count.CountN(4)
         ' The note position is half the space left, so Yp 1080 and a note height of 200 give a top
         ' of 440.
-        sql = "insert into todo_fusen values(" & NewFuid & "," & Cheng(User_N) & "," & CStr(Cfu_tree1_code) & "," & Cheng(Fusen_title) & "," & CStr(Newid) & "," & CStr((Yp - fusen.Height) / 2) & "," & CStr((Xp - fusen.Width) / 2) & "," & CStr(Fusen_Dheight) & "," & CStr(Fusen_Dwidth) & "," & CStr(True) & "," & CStr(False) & ")"
+        sql = "insert into todo_fusen values(" & NewFuid & "," & Cheng(User_N) & "," & CStr(Cfu_tree1_code) & "," & Cheng(Fusen_title) & "," & CStr(Newid) & "," & CStr(CInt((Yp - fusen.Height) / 2)) & "," & CStr(CInt((Xp - fusen.Width) / 2)) & "," & CStr(Fusen_Dheight) & "," & CStr(Fusen_Dwidth) & "," & CStr(True) & "," & CStr(False) & ")"
         cm.CommandText = sql
         cm.ExecuteNonQuery()
         todomain.Fusen_Add(NewFuid, Cfu_tree1_code, Fusen_title, Newid, CInt((Yp - fusen.Height) / 2), CInt((Xp - fusen.Width) / 2), Fusen_Dheight, Fusen_Dwidth, True, True, 0)

@@ -102,7 +102,7 @@ Partial Public Class todomain
             ' An OSMV of exactly 9 matches neither case, so Panel3 keeps its current font.
             Select Case define.OSMV 'windows version
                 Case Is < 9
-                    Panel3.Font = New Font("Meryo UI", 9)
+                    Panel3.Font = New Font("Meiryo UI", 9)
                 Case Is > 9
                     Panel3.Font = New Font("Yu Gothic UI", 9)
             End Select

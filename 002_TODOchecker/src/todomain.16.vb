@@ -260,10 +260,9 @@ Partial Public Class todomain
             i = CountN(4)
             ' Values follow the table's column order: number, user, tree code, tree key, item
             ' code, top, left, height, width, then the two flags. The start position centres the
-            ' note: with Yp 1000 and a note 200 high, top is 400. "/" gives a Double, so an odd
-            ' difference such as 1000 - 201 is written as 399.5, while Fusen_Add receives CInt's
-            ' 400.
-            sql = "insert into todo_fusen values(" & i & "," & Cheng(User_N) & "," & tree1_code & "," & Cheng(tree_key) & "," & item_code & "," & (Yp - fusen.Height) / 2 & "," & (Xp - fusen.Width) / 2 & "," & Fusen_Dheight & "," & Fusen_Dwidth & "," & True & "," & False & ")"
+            ' note: with Yp 1000 and a note 200 high, top is 400. An odd difference such as
+            ' 1000 - 201 is rounded by CInt to 400, as Fusen_Add receives it.
+            sql = "insert into todo_fusen values(" & i & "," & Cheng(User_N) & "," & tree1_code & "," & Cheng(tree_key) & "," & item_code & "," & CInt((Yp - fusen.Height) / 2) & "," & CInt((Xp - fusen.Width) / 2) & "," & Fusen_Dheight & "," & Fusen_Dwidth & "," & True & "," & False & ")"
             ftodoserCommand.CommandText = sql
             ftodoserCommand.ExecuteNonQuery()
             If add_code Then
@@ -287,7 +286,7 @@ Partial Public Class todomain
 
         If Check_fusen_item_code(CStr(item_code), user_nam) = False Then  '付箋すでにあり
             i = CountN(4)
-            sql = "insert into todo_fusen values(" & i & "," & Cheng(user_nam) & "," & tree1_code & "," & Cheng(tree_key) & "," & item_code & "," & (Yp - fusen.Height) / 2 & "," & (Xp - fusen.Width) / 2 & "," & Fusen_Dheight & "," & Fusen_Dwidth & "," & True & "," & False & ")"
+            sql = "insert into todo_fusen values(" & i & "," & Cheng(user_nam) & "," & tree1_code & "," & Cheng(tree_key) & "," & item_code & "," & CInt((Yp - fusen.Height) / 2) & "," & CInt((Xp - fusen.Width) / 2) & "," & Fusen_Dheight & "," & Fusen_Dwidth & "," & True & "," & False & ")"
             ftodoserCommand.CommandText = sql
             ftodoserCommand.ExecuteNonQuery()
             If add_code Then

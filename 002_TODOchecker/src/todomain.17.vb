@@ -317,7 +317,8 @@ ERRORSUB:
         'カンマ区切りのフィールドを1行読み込み
         '読み込んだ行が配列で返される。2行目が本番
         elems = tfp.ReadFields()
-        If elems(0) <> "カテゴリー" And elems(0) <> "Category" Then
+        ' An empty file has no first line, and ReadFields gives Nothing.
+        If elems Is Nothing OrElse (elems(0) <> "カテゴリー" And elems(0) <> "Category") Then
             MsgBox(MSG72, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, MSG.Warning)
             tfp.Close()
             Exit Sub

@@ -457,7 +457,8 @@ ErrHandle:
         Else
             If InStr(mstr, "'") > 0 Then
 
-            ElseIf Len(mstr) > 64 Then
+            End If
+            If Len(mstr) > 64 Then
                 MsgBox(MSG.MSG7, MsgBoxStyle.Exclamation, MSG.Warning)
                 eventArgs.CancelEdit = True
                 TreeView1.SelectedNode.BeginEdit()

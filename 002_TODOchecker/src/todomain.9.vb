@@ -190,7 +190,7 @@ Partial Public Class todomain
                         ' previous font.
                         Select Case OSMV
                             Case Is < 9         'OS関連=========================================
-                                Panel3.Font = New Font("Meryo UI", 9)
+                                Panel3.Font = New Font("Meiryo UI", 9)
                             Case Is > 9         'OS関連=========================================
                                 Panel3.Font = New Font("Yu Gothic UI", 9)
                         End Select
