@@ -90,18 +90,22 @@ Partial Public Class todomain
 						Dim Target_Time As String
 						Dim Dsql_limit As Integer
 						Dim t_sort As String
+						Dim Next_hour As Integer
+						Dim Next_min As Integer
 						Target_Time = DataGridView1.SelectedCells(0).Value
 						Target_Time = Replace(Target_Time, ":", "")
 						' Worked example: "12:30" becomes 1230, so the hour part is 1230 \ 100 =
 						' 12 and the minutes are (30 + 10) Mod 60 = 40, giving "12:40". From "12:55"
 						' the minutes pass 60, so (55 + 10) \ 60 = 1 is carried into the hour: "13:05".
-						t_sort = Format(Target_Time \ 100 + (Microsoft.VisualBasic.Right(Target_Time, 2) + 10) \ 60, "00") & ":" & Format((Microsoft.VisualBasic.Right(Target_Time, 2) + 10) Mod 60, "00")
+						Next_min = Microsoft.VisualBasic.Right(Target_Time, 2) + 10
+						Next_hour = Target_Time \ 100 + Next_min \ 60
+						t_sort = Format(Next_hour, "00") & ":" & Format(Next_min Mod 60, "00")
 						DataGridView1.SelectedCells(0).Value = t_sort
 
 						t = DataGridView1.SelectedCells(0).RowIndex
 
 						' Stored as an HHMM integer, so "12:40" is saved as 1240.
-						Dsql_limit = (Target_Time \ 100 + (Microsoft.VisualBasic.Right(Target_Time, 2) + 10) \ 60) * 100 + (Microsoft.VisualBasic.Right(Target_Time, 2) + 10) Mod 60
+						Dsql_limit = Next_hour * 100 + Next_min Mod 60
 
 						sql = "update todo_item set item_limit=" & Dsql_limit & _
 						" where item_code=" & DataGridView1.Rows(t).Tag
