@@ -90,7 +90,7 @@ errGoTo:
 
 
     '初期値に戻すボタン
-    Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         ' Only the controls are reset; nothing is written until Button2. Unchecking CheckBox1
         ' disables the radio buttons.
         CheckBox1.Checked = False
@@ -140,9 +140,9 @@ errGoTo:
         End If
     End Sub
 
-    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button2.Click
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Dim err1 As Boolean
-        Dim out_msg As Int16
+        Dim out_msg As MsgBoxResult
 
         Const prg_name As String = "TODOchecker"
         Dim exe_path As String = My.Application.Info.DirectoryPath
@@ -151,8 +151,8 @@ errGoTo:
         exe_path = """" & icon_name & """ ""%1"""
 
         out_msg = MsgBox(msga.MSG3, MsgBoxStyle.OkCancel, msga.Yesno)
-        ' 1 is OK. Cancel writes nothing but still closes the dialog, without a warning.
-        If out_msg = 1 Then
+        ' Cancel writes nothing but still closes the dialog, without a warning.
+        If out_msg = MsgBoxResult.Ok Then
             err1 = True
             ' Any failure jumps to finish with err1 still True. Writes made before the failure
             ' stay in place.
@@ -207,19 +207,18 @@ errGoTo:
 
             Else
                 'レジストリに値を設定する
-                Const regName3 As String =
+                Const run_key_name As String =
                      "Software\Microsoft\Windows\CurrentVersion\Run"
                 ' The value is written even when it is about to be removed, so DeleteValue below
                 ' always finds it. It holds the stored startup file path, not the exe path.
                 My.Computer.Registry.SetValue("HKEY_CURRENT_USER\" &
-                    regName3, "TODOchecker", File_path)
+                    run_key_name, "TODOchecker", File_path)
 
                 If RadioButton3.Checked Then
 
                 Else
                     ' The key must be opened writable for DeleteValue, and is closed after it.
-                    Dim run_key As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey(
-                        "Software\Microsoft\Windows\CurrentVersion\Run", True)
+                    Dim run_key As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey(run_key_name, True)
                     run_key.DeleteValue("TODOchecker")
                     run_key.Close()
                 End If
