@@ -97,7 +97,7 @@ Public Class export
     End Sub
 
     '出力ボタンクリック時処理
-    Private Sub Command1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button1.Click
         Dim st1 As String
         Dim st2 As String
         Dim dayT As Date

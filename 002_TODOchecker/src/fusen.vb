@@ -221,19 +221,19 @@ Public Class fusen
 
         cm2.CommandText = sql2
         rs2 = cm2.ExecuteReader
-        Dim a As String
+        Dim hy_nam As String
         ' With no record the notes side opens empty.
         If rs2.Read = False Then
-            a = ""
+            hy_nam = ""
         Else
-            a = rs2(0)
+            hy_nam = rs2(0)
         End If
         rs2.Close()
         rs.Close()
 
-        TextBox2.Text = a
+        TextBox2.Text = hy_nam
         ' Record keeps the loaded notes so Deactivate can tell whether they were edited.
-        Record = a
+        Record = hy_nam
         TextBox2.BackColor = Label1.BackColor
         TextBox2.Visible = True
 
@@ -692,7 +692,7 @@ Public Class fusen
 
 
             'oleで色を数字に変換する
-            Dim OleC As Integer = ColorTranslator.ToOle(Label1.BackColor).ToString
+            Dim OleC As Integer = ColorTranslator.ToOle(Label1.BackColor)
 
             sql = "update todo_fusen set etc=" & OleC & " where fusen_num=" & Me.Tag
 

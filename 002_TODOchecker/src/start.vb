@@ -1049,11 +1049,11 @@ E_rtn:
         If todomain.WindowState <> FormWindowState.Minimized Then
             todomain.Tree_refresh()
         End If
-        Dim fs1 As New fusen
+        Dim fs1 As fusen
         ' The last form owned by fusen is taken as the new note. With no owned forms, the index -1
         ' throws.
         Newkey = fusen.OwnedForms.Length
-        fs1 = CType(fusen.OwnedForms.GetValue(Newkey - 1), Form)
+        fs1 = fusen.OwnedForms(Newkey - 1)
         fs1.TextBox1.BackColor = fs1.Label1.BackColor
         fs1.TextBox1.Visible = True
         ' The title box is shown and selected so the new note can be named at once.

@@ -388,14 +388,13 @@ Partial Public Class todomain
                     fusen.OwnedForms(ct).Controls("button4").BackColor = fusen.OwnedForms(ct).Controls("label1").BackColor
                     fusen.OwnedForms(ct).Controls("button5").BackColor = fusen.OwnedForms(ct).Controls("label1").BackColor
                 End If
-                Dim WC2 As Integer = WC
                 Dim C1 As String
                 ' With tree tag 1 the note shows only the date; otherwise column 3 of the row is
                 ' appended.
                 If TreeView1.SelectedNode.Tag = 1 Then
-                    C1 = MSG.MSG51 & text_cheng.IChengS(WC2)
+                    C1 = MSG.MSG51 & text_cheng.IChengS(WC)
                 Else
-                    C1 = MSG.MSG51 & text_cheng.IChengS(WC2) & " " & DataGridView1.Item(3, i).Value
+                    C1 = MSG.MSG51 & text_cheng.IChengS(WC) & " " & DataGridView1.Item(3, i).Value
                 End If
 
                 fusen.OwnedForms(ct).Controls("textbox1").Tag = C1

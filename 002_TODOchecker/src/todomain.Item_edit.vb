@@ -3,8 +3,8 @@ Partial Public Class todomain
 
 	Private Sub l_copy_Click(eventSender As System.Object, eventArgs As System.EventArgs) Handles Tl_copy.Click, l_copy.Click, Cl_copy.Click
 		Dim t, t_sort As Integer
-		Dim N_N As String
-		Dim R_N As String
+		Dim tree_key As String
+		Dim item_nam As String
 		Dim Etarget As String
 		Dim KugiriFlg As Integer
 		t = DataGridView1.SelectedCells(0).RowIndex
@@ -31,8 +31,8 @@ Partial Public Class todomain
 		cm.CommandText = sql
 		rs = cm.ExecuteReader
 		rs.Read()
-		N_N = CStr(rs(1))
-		R_N = CStr(rs(2))
+		tree_key = CStr(rs(1))
+		item_nam = CStr(rs(2))
 		'未入力の場合にNULLが入ってくるため
 		If IsDBNull(rs(5)) Then
 			Etarget = ""
@@ -40,7 +40,7 @@ Partial Public Class todomain
 			Etarget = CStr(rs(5))
 		End If
 		' Goes through cm2 because the reader on cm is still open.
-		sql = "insert into todo_item values(" & t_sort & "," & Cheng(N_N) & "," & Cheng(R_N) & "," & rs(3) & "," & rs(4) & "," & Cheng(Etarget) & "," & KugiriFlg & ")"
+		sql = "insert into todo_item values(" & t_sort & "," & Cheng(tree_key) & "," & Cheng(item_nam) & "," & rs(3) & "," & rs(4) & "," & Cheng(Etarget) & "," & KugiriFlg & ")"
 		cm2.CommandText = sql
 
 		cm2.ExecuteNonQuery()

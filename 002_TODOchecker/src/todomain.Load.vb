@@ -34,12 +34,12 @@ Partial Public Class todomain
     End Sub
     Public Shared Sub ShowErrorMessage(ByVal ex As Exception, ByVal extraMessage As String)
         On Error Resume Next
-        Dim Kaishi As String
+        Dim Log_file As String
         ' The name joins unpadded date parts, so 2025-05-05 09:03:07 gives "error202555937.log".
         ' Output mode replaces an existing file with the same name.
-        Kaishi = System.Environment.GetFolderPath(System.Environment.SpecialFolder.MyDocuments) & "\todochecker" & "\logs" & "\error" & Now.Year & Now.Month & Now.Day & Now.Hour & Now.Minute & Now.Second & ".log"
+        Log_file = System.Environment.GetFolderPath(System.Environment.SpecialFolder.MyDocuments) & "\todochecker" & "\logs" & "\error" & Now.Year & Now.Month & Now.Day & Now.Hour & Now.Minute & Now.Second & ".log"
 
-        FileOpen(1, Kaishi, OpenMode.Output, OpenAccess.Write)
+        FileOpen(1, Log_file, OpenMode.Output, OpenAccess.Write)
         Dim errData As String = extraMessage & ControlChars.CrLf & ControlChars.CrLf & ex.Message & ControlChars.CrLf & ControlChars.CrLf & ex.StackTrace
         PrintLine(1, errData)
         FileClose(1)

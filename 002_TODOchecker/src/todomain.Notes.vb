@@ -299,7 +299,7 @@ Partial Public Class todomain
         'data reader
         Dim ftodoserCommand As OleDbCommand
         Dim ftodoRdr As OleDbDataReader
-        Dim ffuseninstance As System.Windows.Forms.Form
+        Dim ffuseninstance As fusen
         Dim fsql As String
         ftodoserCommand = New OleDbCommand
 
@@ -358,53 +358,53 @@ Partial Public Class todomain
             If ftodoRdr(0) = 0 And yuko_flg Then
 
                 ftodoRdr.Close()
-                ffuseninstance = (New fusen())
-                CType(ffuseninstance, fusen).Label1.Font = Panel3.Font
-                CType(ffuseninstance, fusen).Label2.Font = Panel3.Font
-                CType(ffuseninstance, fusen).TextBox1.Font = Panel3.Font
-                CType(ffuseninstance, fusen).TextBox2.Font = Panel3.Font
+                ffuseninstance = New fusen()
+                ffuseninstance.Label1.Font = Panel3.Font
+                ffuseninstance.Label2.Font = Panel3.Font
+                ffuseninstance.TextBox1.Font = Panel3.Font
+                ffuseninstance.TextBox2.Font = Panel3.Font
 
                 If Japan_flg Then
-                    CType(ffuseninstance, fusen).Cfu2_Create_fusen.Text = "付箋の新規作成"
-                    CType(ffuseninstance, fusen).Cfu2_sch.Text = "予定"
-                    CType(ffuseninstance, fusen).Cfu2_todo.Text = "TODO"
-                    CType(ffuseninstance, fusen).Cfu2_memo.Text = "メモ"
-                    CType(ffuseninstance, fusen).Cfu2_day.Text = "日次"
-                    CType(ffuseninstance, fusen).Cfu2_week.Text = "週次"
-                    CType(ffuseninstance, fusen).Cfu2_month.Text = "月次"
+                    ffuseninstance.Cfu2_Create_fusen.Text = "付箋の新規作成"
+                    ffuseninstance.Cfu2_sch.Text = "予定"
+                    ffuseninstance.Cfu2_todo.Text = "TODO"
+                    ffuseninstance.Cfu2_memo.Text = "メモ"
+                    ffuseninstance.Cfu2_day.Text = "日次"
+                    ffuseninstance.Cfu2_week.Text = "週次"
+                    ffuseninstance.Cfu2_month.Text = "月次"
 
-                    CType(ffuseninstance, fusen).Cfu_removecheck.Text = "済みにしてはがす"
-                    CType(ffuseninstance, fusen).Cfu_check.Text = "済にする(日付が変わり未実施に戻ると再表示)"
-                    CType(ffuseninstance, fusen).Cfu_kiroku.Text = "実施記録を編集する"
-                    CType(ffuseninstance, fusen).Cfu_remove.Text = "はがす"
+                    ffuseninstance.Cfu_removecheck.Text = "済みにしてはがす"
+                    ffuseninstance.Cfu_check.Text = "済にする(日付が変わり未実施に戻ると再表示)"
+                    ffuseninstance.Cfu_kiroku.Text = "実施記録を編集する"
+                    ffuseninstance.Cfu_remove.Text = "はがす"
 
-                    CType(ffuseninstance, fusen).Cfu_dvalue.Text = "既定の大きさにする"
+                    ffuseninstance.Cfu_dvalue.Text = "既定の大きさにする"
 
-                    CType(ffuseninstance, fusen).Button1.Text = "裏"
-                    CType(ffuseninstance, fusen).Button2.Text = "済"
-                    CType(ffuseninstance, fusen).Button3.Text = "色"
-                    CType(ffuseninstance, fusen).Button4.Text = "ク"
-                    CType(ffuseninstance, fusen).Button5.Text = "起"
+                    ffuseninstance.Button1.Text = "裏"
+                    ffuseninstance.Button2.Text = "済"
+                    ffuseninstance.Button3.Text = "色"
+                    ffuseninstance.Button4.Text = "ク"
+                    ffuseninstance.Button5.Text = "起"
                 Else
-                    CType(ffuseninstance, fusen).Cfu2_Create_fusen.Text = "New Sticky-notes"
-                    CType(ffuseninstance, fusen).Cfu2_sch.Text = "Plan"
-                    CType(ffuseninstance, fusen).Cfu2_todo.Text = "Todo"
-                    CType(ffuseninstance, fusen).Cfu2_memo.Text = "Memo"
-                    CType(ffuseninstance, fusen).Cfu2_day.Text = "Day"
-                    CType(ffuseninstance, fusen).Cfu2_week.Text = "Week"
-                    CType(ffuseninstance, fusen).Cfu2_month.Text = "Month"
+                    ffuseninstance.Cfu2_Create_fusen.Text = "New Sticky-notes"
+                    ffuseninstance.Cfu2_sch.Text = "Plan"
+                    ffuseninstance.Cfu2_todo.Text = "Todo"
+                    ffuseninstance.Cfu2_memo.Text = "Memo"
+                    ffuseninstance.Cfu2_day.Text = "Day"
+                    ffuseninstance.Cfu2_week.Text = "Week"
+                    ffuseninstance.Cfu2_month.Text = "Month"
 
-                    CType(ffuseninstance, fusen).Cfu_removecheck.Text = "Remove after checked"
-                    CType(ffuseninstance, fusen).Cfu_check.Text = "Checked"
-                    CType(ffuseninstance, fusen).Cfu_kiroku.Text = "Edit record"
-                    CType(ffuseninstance, fusen).Cfu_remove.Text = "Remove"
-                    CType(ffuseninstance, fusen).Cfu_dvalue.Text = "Set to default"
+                    ffuseninstance.Cfu_removecheck.Text = "Remove after checked"
+                    ffuseninstance.Cfu_check.Text = "Checked"
+                    ffuseninstance.Cfu_kiroku.Text = "Edit record"
+                    ffuseninstance.Cfu_remove.Text = "Remove"
+                    ffuseninstance.Cfu_dvalue.Text = "Set to default"
 
-                    CType(ffuseninstance, fusen).Button1.Text = "B"
-                    CType(ffuseninstance, fusen).Button2.Text = "X"
-                    CType(ffuseninstance, fusen).Button3.Text = "Co"
-                    CType(ffuseninstance, fusen).Button4.Text = "C"
-                    CType(ffuseninstance, fusen).Button5.Text = "S"
+                    ffuseninstance.Button1.Text = "B"
+                    ffuseninstance.Button2.Text = "X"
+                    ffuseninstance.Button3.Text = "Co"
+                    ffuseninstance.Button4.Text = "C"
+                    ffuseninstance.Button5.Text = "S"
 
                 End If
 
@@ -455,12 +455,12 @@ Partial Public Class todomain
 
                 End Select
 
-                CType(ffuseninstance, fusen).Label2.Text = cstr1
-                CType(ffuseninstance, fusen).Label1.Text = CStr(ftodoRdr(0)) ' item_nam
+                ffuseninstance.Label2.Text = cstr1
+                ffuseninstance.Label1.Text = CStr(ftodoRdr(0)) ' item_nam
 
-                CType(ffuseninstance, fusen).TextBox1.Tag = cstr1
-                CType(ffuseninstance, fusen).TextBox1.Text = CStr(ftodoRdr(0)) ' item_nam
-                CType(ffuseninstance, fusen).TextBox2.Tag = ftodoRdr(0) ' item_nam
+                ffuseninstance.TextBox1.Tag = cstr1
+                ffuseninstance.TextBox1.Text = CStr(ftodoRdr(0)) ' item_nam
+                ffuseninstance.TextBox2.Tag = ftodoRdr(0) ' item_nam
 
                 ftodoRdr.Close()
 
@@ -471,38 +471,38 @@ Partial Public Class todomain
 
                     Select Case tree1_code
                         Case 0
-                            CType(ffuseninstance, fusen).Label1.BackColor = Color.LavenderBlush
+                            ffuseninstance.Label1.BackColor = Color.LavenderBlush
                         Case 1
-                            CType(ffuseninstance, fusen).Label1.BackColor = Color.Honeydew
+                            ffuseninstance.Label1.BackColor = Color.Honeydew
                         Case 2
-                            CType(ffuseninstance, fusen).Label1.BackColor = Color.Thistle
+                            ffuseninstance.Label1.BackColor = Color.Thistle
                         Case 3
-                            CType(ffuseninstance, fusen).Label1.BackColor = Color.Lavender
+                            ffuseninstance.Label1.BackColor = Color.Lavender
                         Case 4
-                            CType(ffuseninstance, fusen).Label1.BackColor = Color.WhiteSmoke
+                            ffuseninstance.Label1.BackColor = Color.WhiteSmoke
                         Case 5
-                            CType(ffuseninstance, fusen).Label1.BackColor = Color.LightYellow
+                            ffuseninstance.Label1.BackColor = Color.LightYellow
                     End Select
-                    CType(ffuseninstance, fusen).Button2.Tag = False
+                    ffuseninstance.Button2.Tag = False
                 Else
-                    CType(ffuseninstance, fusen).Label1.BackColor = ColorTranslator.FromOle(etc)
-                    CType(ffuseninstance, fusen).Button2.Tag = True
+                    ffuseninstance.Label1.BackColor = ColorTranslator.FromOle(etc)
+                    ffuseninstance.Button2.Tag = True
                 End If
 
-                CType(ffuseninstance, fusen).Label2.BackColor = CType(ffuseninstance, fusen).Label1.BackColor
-                CType(ffuseninstance, fusen).Button1.BackColor = CType(ffuseninstance, fusen).Label1.BackColor
-                CType(ffuseninstance, fusen).Button2.BackColor = CType(ffuseninstance, fusen).Label1.BackColor
-                CType(ffuseninstance, fusen).Button3.BackColor = CType(ffuseninstance, fusen).Label1.BackColor
-                CType(ffuseninstance, fusen).Button4.BackColor = CType(ffuseninstance, fusen).Label1.BackColor
-                CType(ffuseninstance, fusen).Button5.BackColor = CType(ffuseninstance, fusen).Label1.BackColor
+                ffuseninstance.Label2.BackColor = CType(ffuseninstance, fusen).Label1.BackColor
+                ffuseninstance.Button1.BackColor = CType(ffuseninstance, fusen).Label1.BackColor
+                ffuseninstance.Button2.BackColor = CType(ffuseninstance, fusen).Label1.BackColor
+                ffuseninstance.Button3.BackColor = CType(ffuseninstance, fusen).Label1.BackColor
+                ffuseninstance.Button4.BackColor = CType(ffuseninstance, fusen).Label1.BackColor
+                ffuseninstance.Button5.BackColor = CType(ffuseninstance, fusen).Label1.BackColor
 
 
                 ' The tags carry the note's identity: the form holds the note number, Label1 the
                 ' item code and Button1 the tree code. Above, TextBox1.Tag keeps the caption text
                 ' and TextBox2.Tag the item name.
                 ffuseninstance.Tag = fusen_num
-                CType(ffuseninstance, fusen).Label1.Tag = item_code
-                CType(ffuseninstance, fusen).Button1.Tag = tree1_code
+                ffuseninstance.Label1.Tag = item_code
+                ffuseninstance.Button1.Tag = tree1_code
 
                 ' Fusen3_flg 0 restores the saved position. Values 1 to 4 ignore it and stack
                 ' notes by accumulating ty, so ty must be reset before a batch, as fusen_loadNV
@@ -545,13 +545,13 @@ Partial Public Class todomain
                 ' These replace the Panel3 font set above for Label1 and both text boxes; Label2
                 ' keeps Panel3's font.
                 If Japan_flg Then
-                    CType(ffuseninstance, fusen).Label1.Font = New Font("Yu Gothic UI", Font_Size)
-                    CType(ffuseninstance, fusen).TextBox1.Font = New Font("Yu Gothic UI", Font_Size)
-                    CType(ffuseninstance, fusen).TextBox2.Font = New Font("Yu Gothic UI", Font_Size)
+                    ffuseninstance.Label1.Font = New Font("Yu Gothic UI", Font_Size)
+                    ffuseninstance.TextBox1.Font = New Font("Yu Gothic UI", Font_Size)
+                    ffuseninstance.TextBox2.Font = New Font("Yu Gothic UI", Font_Size)
                 Else
-                    CType(ffuseninstance, fusen).Label1.Font = New Font("Arial", Font_Size)
-                    CType(ffuseninstance, fusen).TextBox1.Font = New Font("Arial", Font_Size)
-                    CType(ffuseninstance, fusen).TextBox2.Font = New Font("Arial", Font_Size)
+                    ffuseninstance.Label1.Font = New Font("Arial", Font_Size)
+                    ffuseninstance.TextBox1.Font = New Font("Arial", Font_Size)
+                    ffuseninstance.TextBox2.Font = New Font("Arial", Font_Size)
                 End If
                 ' Show(fusen) makes the default fusen instance the owner, which is why every loop
                 ' in this class finds the notes through fusen.OwnedForms.

@@ -156,8 +156,7 @@ ERRORSUB:
         Dim TempToday As Date 'サーチカレンダー
         Dim F_day As Date    'サーチの最終日
         Dim TempT2day As String
-        Dim KEY488 As String = ""
-        Dim TempKey488 As String = ""
+        Dim Work_time As String = ""
 
 
         ' The report covers eight days, from one year ago through seven days after that. The loop
@@ -192,15 +191,15 @@ ERRORSUB:
             rs.Read()
             Dim FC As Integer = rs(0)
             rs.Close()
-            KEY488 = ""
-            ' KEY488 takes the MSG69 row's hy_nam. When an MSG70 row exists, its hy_nam is
+            Work_time = ""
+            ' Work_time takes the MSG69 row's hy_nam. When an MSG70 row exists, its hy_nam is
             ' appended after a dash, so "A" and "B" give " A-B".
             sql = "select hy_nam from todo_record where item_nam=" & Cheng(MSG.MSG69) & " and rec_day=" & search2
             cm.CommandText = sql
             rs = cm.ExecuteReader
             If rs.Read = False Then
             Else
-                KEY488 = rs(0)
+                Work_time = rs(0)
             End If
             rs.Close()
             sql = "select hy_nam from todo_record where item_nam=" & Cheng(MSG.MSG70) & " and rec_day=" & search2
@@ -214,10 +213,10 @@ ERRORSUB:
                     Dim CurTimeString As Date = Date.Now '現在時刻
 
                     Dim CurTime As TimeSpan = CurTimeString.TimeOfDay
-                    KEY488 = " " & KEY488 & "-" & Strings.Left(CurTime.ToString(), 5)
+                    Work_time = " " & Work_time & "-" & Strings.Left(CurTime.ToString(), 5)
                 Else
 
-                    KEY488 = " " & KEY488 & "-" & rs(0)
+                    Work_time = " " & Work_time & "-" & rs(0)
                 End If
             End If
             rs.Close()
@@ -227,7 +226,7 @@ ERRORSUB:
             If FC > 0 Then
                 PrintLine(1, "") '改行
 
-                PrintLine(1, F_day2 & KEY488 & MSG.MSG68)
+                PrintLine(1, F_day2 & Work_time & MSG.MSG68)
                 Empty_flg = False
             End If
 

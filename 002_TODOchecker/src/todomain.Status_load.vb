@@ -342,7 +342,7 @@ L0:
         List_refresh()
     End Sub
 
-    Private Sub new_file_Click(eventSender As Object, eventArgs As EventArgs) Handles f_new.Click
+    Private Sub f_new_Click(eventSender As Object, eventArgs As EventArgs) Handles f_new.Click
         SaveFileDialog1.Title = MSG.Newfile
         SaveFileDialog1.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
         SaveFileDialog1.Filter = "OMI | *.omi"

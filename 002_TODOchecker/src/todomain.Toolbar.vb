@@ -35,10 +35,10 @@ Partial Public Class todomain
             f_i -= 1
             ' Only note windows whose label1 Tag holds this item code are updated. The loop runs
             ' from the last owned form down to index 0.
-            If CObj(fusen.OwnedForms(f_i).Controls("label1").Tag) = Move_itemcode Then
+            If fusen.OwnedForms(f_i).Controls("label1").Tag = Move_itemcode Then
                 ' Notes whose button2 Tag is True keep their current colours. Only the texts below
                 ' are changed on them.
-                If CObj(fusen.OwnedForms(f_i).Controls("button2").Tag) = False Then
+                If fusen.OwnedForms(f_i).Controls("button2").Tag = False Then
                     fusen.OwnedForms(f_i).Controls("label1").BackColor = Color.Honeydew
                     fusen.OwnedForms(f_i).Controls("label2").BackColor = fusen.OwnedForms(f_i).Controls("label1").BackColor
                     fusen.OwnedForms(f_i).Controls("button1").BackColor = fusen.OwnedForms(f_i).Controls("label1").BackColor
@@ -194,7 +194,7 @@ Partial Public Class todomain
         start.Close()
         Me.Dispose()
     End Sub
-    Private Sub close_file_Click(eventSender As System.Object, eventArgs As System.EventArgs) Handles f_close.Click
+    Private Sub f_close_Click(eventSender As System.Object, eventArgs As System.EventArgs) Handles f_close.Click
         Me.Close()
     End Sub
 

@@ -191,30 +191,28 @@ Partial Public Class todomain
         ' Rows come in tree_code order. A child can only attach if its parent node was already
         ' added by an earlier row.
         sql = "select * from todo_tree" & " where tree1_code=" & Hit & " order by tree_code"
-        Dim gino As String
+        Dim tree_key As String
         cm.CommandText = sql
         rs = cm.ExecuteReader()
-        Dim rs1 As Integer
-        Dim rs2 As Integer
+        Dim tree1_code As Integer
         Do While rs.Read()
-            rs1 = rs(0)
-            rs2 = rs(1)
-            gino = rs(2)
-            Dim rs3 As String
-            rs3 = rs(3)
-            Dim rs4 As String
-            rs4 = rs(4)
+            tree1_code = rs(1)
+            tree_key = rs(2)
+            Dim ptree_key As String
+            ptree_key = rs(3)
+            Dim tree_nam As String
+            tree_nam = rs(4)
             ' When column 3 is "0", the row is a root node. Column 2 becomes the node key, column
             ' 4 its text, and column 1 its Tag.
             If rs(3) = "0" Then
-                NodX = TreeView1.Nodes.Add(gino, rs4)
-                NodX.Tag = rs2
+                NodX = TreeView1.Nodes.Add(tree_key, tree_nam)
+                NodX.Tag = tree1_code
             Else
                 On Error GoTo L0
                 ' The parent is searched at all levels by key. If no node has that key, Find
                 ' returns an empty array, indexing it fails, and control jumps to L0.
-                NodX = TreeView1.Nodes.Find(rs3, True)(0).Nodes.Add(gino, rs4)
-                NodX.Tag = rs2
+                NodX = TreeView1.Nodes.Find(ptree_key, True)(0).Nodes.Add(tree_key, tree_nam)
+                NodX.Tag = tree1_code
                 On Error GoTo 0
             End If
         Loop
@@ -223,11 +221,11 @@ Partial Public Class todomain
 L0:
         On Error Resume Next
         rs.Close()
-        sql = "delete from todo_tree where tree_key=" & text_cheng.Cheng(gino)
+        sql = "delete from todo_tree where tree_key=" & text_cheng.Cheng(tree_key)
         cm.CommandText = sql
         cm.ExecuteNonQuery()
     End Sub
-    Private Sub start_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles f_start.Click
+    Private Sub f_start_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles f_start.Click
         Dim msg1 As Integer
         msg1 = MsgBox(MSG.MSG14, MsgBoxStyle.OkCancel, MSG.Yesno)
         ' Cancel leaves all stored data untouched.
