@@ -118,9 +118,9 @@ Public Class kanri
     '登録
     Private Sub Button3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button3.Click
         Dim ret As Integer
-        ' MsgBox returns 1 for OK, so Cancel leaves every setting and the form unchanged.
+        ' Cancel leaves every setting and the form unchanged.
         ret = MsgBox(MSG.KMSG1, MsgBoxStyle.OkCancel, MSG.Info)
-        If ret = 1 Then
+        If ret = MsgBoxResult.Ok Then
             '文字色
             B_color = ColorTranslator.ToOle(TextBox1.BackColor)
             F_color = ColorTranslator.ToOle(TextBox1.ForeColor)
@@ -370,7 +370,7 @@ Public Class kanri
         ' Deletes at once, separately from the register button. Rows with status_id 20 are removed
         ' for every user except User_N, and then the main form's user list is refreshed.
         ret = MsgBox(MSG.KMSG10, MsgBoxStyle.OkCancel, MSG.Info)
-        If ret = 1 Then
+        If ret = MsgBoxResult.Ok Then
             sql = "delete from todo_status where status_id=20 and user_nam <> " & Cheng(User_N)
             cm2.CommandText = sql
             cm2.ExecuteNonQuery()
