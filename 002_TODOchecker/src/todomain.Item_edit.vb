@@ -2,14 +2,14 @@ Partial Public Class todomain
 	Inherits System.Windows.Forms.Form
 
 	Private Sub l_copy_Click(eventSender As System.Object, eventArgs As System.EventArgs) Handles Tl_copy.Click, l_copy.Click, Cl_copy.Click
-		Dim t, t_sort As Integer
+		Dim t, item_code As Integer
 		Dim tree_key As String
 		Dim item_nam As String
 		Dim Etarget As String
-		Dim KugiriFlg As Integer
+		Dim item_sort As Integer
 		t = DataGridView1.SelectedCells(0).RowIndex
-		t_sort = TODOchecker.count.CountN(2)
-		KugiriFlg = TODOchecker.count.CountN(5)
+		item_code = count.CountN(2)
+		item_sort = count.CountN(5)
 
 		If Not Check_item_code(DataGridView1.Rows(t).Tag) Then
 			MsgBox(MSG4, vbExclamation, Info)
@@ -19,13 +19,13 @@ Partial Public Class todomain
 
 		DGignore_flg = True
 		' The flag is raised only around the add and cleared right after it.
-		DataGridView1.Rows.Add(DataGridView1(0, t).Value, 0, DataGridView1(2, t).Value, DataGridView1(3, t).Value, DataGridView1(4, t).Value, "", KugiriFlg)
+		DataGridView1.Rows.Add(DataGridView1(0, t).Value, 0, DataGridView1(2, t).Value, DataGridView1(3, t).Value, DataGridView1(4, t).Value, "", item_sort)
 		DGignore_flg = False
 
 		DGItem = DataGridView1.Rows(DataGridView1.Rows.Count - 1)
 		' The new row's Tag is the new item_code taken from the counter, not the source row's
 		' code.
-		DGItem.Tag = t_sort
+		DGItem.Tag = item_code
 
 		sql = "select * from todo_item where item_code=" & DataGridView1.Rows(t).Tag
 		cm.CommandText = sql
@@ -40,7 +40,7 @@ Partial Public Class todomain
 			Etarget = CStr(rs(5))
 		End If
 		' Goes through cm2 because the reader on cm is still open.
-		sql = "insert into todo_item values(" & t_sort & "," & Cheng(tree_key) & "," & Cheng(item_nam) & "," & rs(3) & "," & rs(4) & "," & Cheng(Etarget) & "," & KugiriFlg & ")"
+		sql = "insert into todo_item values(" & item_code & "," & Cheng(tree_key) & "," & Cheng(item_nam) & "," & rs(3) & "," & rs(4) & "," & Cheng(Etarget) & "," & item_sort & ")"
 		cm2.CommandText = sql
 
 		cm2.ExecuteNonQuery()
