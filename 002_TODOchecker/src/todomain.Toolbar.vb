@@ -98,41 +98,41 @@ Partial Public Class todomain
                                     e As DragEventArgs) Handles ToolStrip5.DragOver
         ' This handler only previews the priority icon under the cursor. Nothing is written to the
         ' database until DragDrop.
-        Dim IN_Letter As New Point(e.X, e.Y)
-        Dim Before_Letter As Point = ToolStrip5.PointToClient(IN_Letter)
-        Dim selectItem As ToolStripItem = ToolStrip5.GetItemAt(Before_Letter)
+        Dim Screen_point As New Point(e.X, e.Y)
+        Dim Client_point As Point = ToolStrip5.PointToClient(Screen_point)
+        Dim selectItem As ToolStripItem = ToolStrip5.GetItemAt(Client_point)
         Dim row As Integer
-        Dim N_num As Integer
+        Dim item_level As Integer
         If D_flg = 4 Then
             row = DataGridView1.SelectedCells(0).RowIndex
             If selectItem Is Nothing Then
                 ' A point between items maps to level 0. The ToolStrip5 item Tags are used both as
                 ' ImageList2 indexes and as item_level values.
-                N_num = 0
+                item_level = 0
             Else
-                N_num = CInt(selectItem.Tag)
+                item_level = CInt(selectItem.Tag)
             End If
-            DataGridView1.Item(0, row).Value = ImageList2.Images.Item(N_num)
+            DataGridView1.Item(0, row).Value = ImageList2.Images.Item(item_level)
         End If
     End Sub
     Private Sub ToolStrip5_DragDrop(sender As Object,
                                     e As DragEventArgs) Handles ToolStrip5.DragDrop
-        Dim IN_Letter As New Point(e.X, e.Y)
-        Dim Before_Letter As Point = ToolStrip5.PointToClient(IN_Letter)
-        Dim selectItem As ToolStripItem = ToolStrip5.GetItemAt(Before_Letter)
+        Dim Screen_point As New Point(e.X, e.Y)
+        Dim Client_point As Point = ToolStrip5.PointToClient(Screen_point)
+        Dim selectItem As ToolStripItem = ToolStrip5.GetItemAt(Client_point)
         Dim row As Integer
-        Dim N_num As Integer
+        Dim item_level As Integer
         If D_flg = 4 Then
             ' D_flg is reset on every drop, whatever the drag state was.
             D_flg = 0
             row = DataGridView1.SelectedCells(0).RowIndex
             If selectItem Is Nothing Then
-                N_num = 0
+                item_level = 0
             Else
-                N_num = CInt(selectItem.Tag)
+                item_level = CInt(selectItem.Tag)
             End If
-            DataGridView1.Item(0, row).Value = ImageList2.Images.Item(N_num)
-            sql = "update todo_item set item_level=" & N_num & " where item_code=" & DataGridView1.Rows(row).Tag
+            DataGridView1.Item(0, row).Value = ImageList2.Images.Item(item_level)
+            sql = "update todo_item set item_level=" & item_level & " where item_code=" & DataGridView1.Rows(row).Tag
             cm.CommandText = sql
             cm.ExecuteNonQuery()
         Else
